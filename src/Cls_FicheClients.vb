@@ -9,9 +9,9 @@ Public Class Cls_FicheClients                                             ' ----
     Dim fp_p As FormP
     Friend EditClient As Cclient
     ''   --------------
-    Dim ftnormal As New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.TIMES_ROMAN, 12, 0, New iTextSharp.text.BaseColor(Color.White))
-    Dim ftdetail As New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.TIMES_ROMAN, 12, 0, New iTextSharp.text.BaseColor(Color.Black))
-    Dim ftdetailIdent As New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.TIMES_ROMAN, 14, 0, New iTextSharp.text.BaseColor(Color.Black))
+    Dim ftnormal As New iTextSharp.text.Font(iTextSharp.text.Font.TIMES_ROMAN, 12, 0, New iTextSharp.text.BaseColor(Color.White))
+    Dim ftdetail As New iTextSharp.text.Font(iTextSharp.text.Font.TIMES_ROMAN, 12, 0, New iTextSharp.text.BaseColor(Color.Black))
+    Dim ftdetailIdent As New iTextSharp.text.Font(iTextSharp.text.Font.TIMES_ROMAN, 14, 0, New iTextSharp.text.BaseColor(Color.Black))
 #Const W32bit = True
 
     Dim wp As iTextSharp.text.pdf.PdfWriter

@@ -19,8 +19,8 @@ Public Class Cls_ListeClients
     ''' ftnormal draws white text, so it can only be read on the gray background the header builders
     ''' set. Other cells use ftdetail.
     ''' </summary>
-    Private ftnormal As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.TIMES_ROMAN, 12, iTextSharp.text.Font.NORMAL, New BaseColor(System.Drawing.Color.White))
-    Private ftdetail As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.TIMES_ROMAN, 12, iTextSharp.text.Font.NORMAL, New BaseColor(System.Drawing.Color.Black))
+    Private ftnormal As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.TIMES_ROMAN, 12, iTextSharp.text.Font.NORMAL, New BaseColor(System.Drawing.Color.White))
+    Private ftdetail As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.TIMES_ROMAN, 12, iTextSharp.text.Font.NORMAL, New BaseColor(System.Drawing.Color.Black))
 
     ''' <summary>
     ''' EditClt may be Nothing. C_listeClient then uses an empty Cclients, which gives a table

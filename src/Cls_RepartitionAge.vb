@@ -18,8 +18,8 @@ Public Class Cls_RepartitionAge
     ''' <summary>
     ''' ftnormal is white text, so it can only be read on the gray header background.
     ''' </summary>
-    Private ftnormal As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.TIMES_ROMAN, 12, iTextSharp.text.Font.NORMAL, New BaseColor(System.Drawing.Color.White))
-    Private ftdetail As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.TIMES_ROMAN, 12, iTextSharp.text.Font.NORMAL, New BaseColor(System.Drawing.Color.Black))
+    Private ftnormal As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.TIMES_ROMAN, 12, iTextSharp.text.Font.NORMAL, New BaseColor(System.Drawing.Color.White))
+    Private ftdetail As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.TIMES_ROMAN, 12, iTextSharp.text.Font.NORMAL, New BaseColor(System.Drawing.Color.Black))
 
     Public Sub New(fp As FormP, EditClt As Cclients, titleP As String)
         fp_p = fp

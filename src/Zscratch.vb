@@ -1,0 +1,38 @@
+Public Class Cls_Stat
+    Sub New(f As FormP)
+    End Sub
+    Sub realiseStatististiquesPDF()
+    End Sub
+    Sub listeClientsPDF()
+    End Sub
+    Sub listeClientsDate()
+    End Sub
+End Class
+Public Class EditionAvanceMail
+    Inherits Form
+    Friend TextMessage As New TextBox
+    Friend contentchange As Boolean
+    Sub New(f As SendMailForm)
+    End Sub
+End Class
+Public Class Form_NL
+    Inherits Form
+    Sub New(f As FormP)
+    End Sub
+    Sub ListeThemes()
+    End Sub
+End Class
+Public Class OptionsWelreVel
+    Inherits Form
+    Sub New(f As FormP)
+    End Sub
+End Class
+Public Class licensequest
+    Inherits Form
+    Sub New(f As FormP)
+    End Sub
+End Class
+Public Class RechercheAvanceUserControl
+    Inherits UserControl
+    Friend ListBoxGroupes As New ListBox
+End Class
