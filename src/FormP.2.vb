@@ -658,7 +658,7 @@ Partial Public Class FormP
         PanelSimilaire.Visible = False
         ChargeTuiles()
     End Sub
-    Private Sub PaddNC_Click(sender As Object, e As EventArgs)
+    Private Sub PaddNC_Click(sender As Object, e As EventArgs) Handles PaddNC.Click
         ' Each test uses "greater than". With NumberContact at exactly 30, 99 or 350, one more add
         ' is still allowed at that level.
         If AppConfig.NumberContact > 30 And AppConfig.VersionNumber = 0 Then
@@ -682,7 +682,7 @@ Partial Public Class FormP
 
 
     End Sub
-    Private Sub BtnAddValid_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddValid_Click(sender As Object, e As EventArgs) Handles BtnAddValid.Click
         Dim i As Integer
         Dim EditC As Cclient
 

@@ -146,7 +146,7 @@ Partial Public Class FormP
     ''' first row. Down has no bound here because SurbrillanceValue wraps past the last row back to
     ''' 0.
     ''' </summary>
-    Private Sub TextRecherche_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextRecherche_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextRecherche.KeyDown
         If e.KeyCode = Keys.Return Then
             If SurbrillantIdClient <> "-1" Then
                 EditClient = BaseClients.GetByID(SurbrillantIdClient)
@@ -172,7 +172,7 @@ Partial Public Class FormP
         End If
     End Sub
 
-    Private Sub TextRecherche_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextRecherche_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextRecherche.TextChanged
         afficheresult()
     End Sub
 
@@ -673,13 +673,13 @@ Partial Public Class FormP
     ''' <summary>
     ''' Hovering the card closes the floating result, group and help panels.
     ''' </summary>
-    Private Sub GroupBoxL_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBoxL_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBoxL.MouseHover
         PanelResult.Visible = False
         PanelGroupes.Visible = False
         P_Help.Visible = False
     End Sub
 
-    Private Sub GroupInfos_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupInfos_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupInfos.MouseHover
         PanelResult.Visible = False
         PanelGroupes.Visible = False
         P_Help.Visible = False
@@ -688,7 +688,7 @@ Partial Public Class FormP
     ''' <summary>
     ''' Typing only opens PanelResult. This tick fills it.
     ''' </summary>
-    Private Sub TimerSearch_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerSearch_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerSearch.Tick
         If PanelResult.Visible = True Then
             rechercheCorrespondance(TextRecherche.Text.ToLower)
         End If
@@ -718,56 +718,57 @@ Partial Public Class FormP
 
     End Sub
 
-    Private Sub GroupBoxL_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBoxL_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBoxL.Enter
         PanelResult.Visible = False
     End Sub
 
-    Private Sub PanelResult_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PanelResult_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PanelResult.Leave
         PanelResult.Visible = False
     End Sub
 
 
-    Private Sub T_Nom_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_Nom_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Nom.Leave
+        saveToElement()
+        rechercheSimilaire()
+    End Sub
+
+    Private Sub T_Prenom_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Prenom.Leave
         saveToElement()
     End Sub
 
-    Private Sub T_Prenom_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_Mail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Mail.Leave
         saveToElement()
     End Sub
 
-    Private Sub T_Mail_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_Tel_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Tel.Leave
         saveToElement()
     End Sub
 
-    Private Sub T_Tel_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_port_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_port.Leave
         saveToElement()
     End Sub
 
-    Private Sub T_port_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_Bat_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Bat.Leave
         saveToElement()
     End Sub
 
-    Private Sub T_Bat_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_Adresse_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Adresse.Leave
         saveToElement()
     End Sub
 
-    Private Sub T_Adresse_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_Code_Postal_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Code_Postal.Leave
         saveToElement()
     End Sub
 
-    Private Sub T_Code_Postal_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_Ville_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Ville.Leave
         saveToElement()
     End Sub
 
-    Private Sub T_Ville_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboSuiviPar_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboDossier.Leave
         saveToElement()
     End Sub
 
-    Private Sub ComboSuiviPar_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        saveToElement()
-    End Sub
-
-    Private Sub ComboSuiviPar_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ComboSuiviPar_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboDossier.KeyUp
         saveToElement()
     End Sub
 
@@ -775,7 +776,7 @@ Partial Public Class FormP
     ''' Loading a client sets ComboDossier.Text, which can raise this event. The guard keeps that
     ''' from saving mid-load.
     ''' </summary>
-    Private Sub ComboDossier_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboDossier_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboDossier.SelectedIndexChanged
         If changeEnCours = False Then
             saveToElement()
         End If
@@ -784,15 +785,15 @@ Partial Public Class FormP
     ''' <summary>
     ''' Saves on every key released, not only on leaving the box.
     ''' </summary>
-    Private Sub T_Reference_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub T_Reference_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles T_Reference.KeyUp
         saveToElement()
     End Sub
 
-    Private Sub T_Reference_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T_Reference_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_Reference.Leave
         saveToElement()
     End Sub
 
-    Private Sub TextRecherche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextRecherche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextRecherche.Click
         afficheresult()
     End Sub
 

@@ -304,11 +304,11 @@ Partial Public Class FormP
     '   ******************************* group Infos *******************************
     ' ***********************************************************************************
 
-    Private Sub GroupInfos_Leave(sender As Object, e As EventArgs)
+    Private Sub GroupInfos_Leave(sender As Object, e As EventArgs) Handles GroupInfos.Leave
         PanelTendance.Visible = False
     End Sub
 
-    Private Sub tendance_Click(sender As Object, e As EventArgs)
+    Private Sub tendance_Click(sender As Object, e As EventArgs) Handles tendance.Click
 
         ' Toggles the trend panel under the trend label and hides the groups panel, so the two
         ' pop-ups never overlap.
@@ -325,40 +325,40 @@ Partial Public Class FormP
 
     End Sub
 
-    Private Sub T_A_Click(sender As Object, e As EventArgs)
+    Private Sub T_A_Click(sender As Object, e As EventArgs) Handles T_A.Click
         ' Each trend button stores its code on the edited contact; chargeface redraws the form
         ' with it.
         EditClient.tendance = "T_A"
         chargeface()
     End Sub
 
-    Private Sub T_B_Click(sender As Object, e As EventArgs)
+    Private Sub T_B_Click(sender As Object, e As EventArgs) Handles T_B.Click
         EditClient.tendance = "T_B"
         chargeface()
     End Sub
 
-    Private Sub T_C_Click(sender As Object, e As EventArgs)
+    Private Sub T_C_Click(sender As Object, e As EventArgs) Handles T_C.Click
         EditClient.tendance = "T_C"
         chargeface()
     End Sub
 
-    Private Sub T_D_Click(sender As Object, e As EventArgs)
+    Private Sub T_D_Click(sender As Object, e As EventArgs) Handles T_D.Click
         EditClient.tendance = "T_D"
         chargeface()
     End Sub
 
 
-    Private Sub T_E_Click(sender As Object, e As EventArgs)
+    Private Sub T_E_Click(sender As Object, e As EventArgs) Handles T_E.Click
         EditClient.tendance = "T_E"
         chargeface()
     End Sub
 
-    Private Sub T_F_Click(sender As Object, e As EventArgs)
+    Private Sub T_F_Click(sender As Object, e As EventArgs) Handles T_F.Click
         EditClient.tendance = "T_F"
         chargeface()
     End Sub
 
-    Private Sub PanelTendance_Leave(sender As Object, e As EventArgs)
+    Private Sub PanelTendance_Leave(sender As Object, e As EventArgs) Handles PanelTendance.Leave
         PanelTendance.Visible = False
     End Sub
 
@@ -367,16 +367,16 @@ Partial Public Class FormP
     '              ---------- P_MENU-----------------"
     ' ********************************************************************************
 
-    Private Sub TextCommentaire_Leave(sender As Object, e As EventArgs)
+    Private Sub TextCommentaire_Leave(sender As Object, e As EventArgs) Handles TextCommentaire.Leave
         saveToElement()
     End Sub
 
-    Private Sub TextCommentaire_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub TextCommentaire_KeyUp(sender As Object, e As KeyEventArgs) Handles TextCommentaire.KeyUp
         ' Saves on every key release as well as on leaving, so a pending comment is never lost.
         saveToElement()
     End Sub
     ' ************************** supprimer contact
-    Private Sub LinkLabelSuppClient_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabelSuppClient_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelSuppClient.LinkClicked
         Dim thereponse As MsgBoxResult
         thereponse = MsgBox(translate.MESS_Delete_User, MsgBoxStyle.YesNoCancel)
         ' Both No and Cancel abort; only Yes deletes.
@@ -394,7 +394,7 @@ Partial Public Class FormP
 
     ' ********************************** SEND MAIL *****************
 
-    Private Sub EnvoyerDesEmailsPersonalisésÀUnEnsembleDeContactsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub EnvoyerDesEmailsPersonalisésÀUnEnsembleDeContactsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnvoyerDesEmails.Click
         Me.Cursor = Cursors.WaitCursor
         Dim frmSendmail As New SendMailForm(Me)
         frmSendmail.Show()
@@ -403,7 +403,7 @@ Partial Public Class FormP
     End Sub
 
     '            ----------------- MEMOIRE*******************
-    Private Sub P_Menu_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub P_Menu_MouseDown(sender As Object, e As MouseEventArgs) Handles P_Menu.MouseDown
         If BaseClients.Count = 0 Then Return
 
 
@@ -415,7 +415,7 @@ Partial Public Class FormP
     ' ************************************************************************
     '   -------- Lien "contact energique" ----------------------------------------
 
-    Private Sub RecentTouch_Click(sender As Object, e As EventArgs)
+    Private Sub RecentTouch_Click(sender As Object, e As EventArgs) Handles RecentTouch.Click
         ' Any value other than 1 is treated as off and becomes 1.
         If EditClient.intouch = 1 Then
             EditClient.intouch = 0
@@ -429,13 +429,13 @@ Partial Public Class FormP
 
 
     ' ----- remonter la list
-    Private Sub Groupes_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Groupes_MouseDown(sender As Object, e As MouseEventArgs) Handles Groupes.MouseDown
         PanelGroupes.Visible = True
         PanelGroupes.BringToFront()
         loadtagstolist(EditClient.tags)
     End Sub
 
-    Private Sub GroupAdd_Click(sender As Object, e As EventArgs)
+    Private Sub GroupAdd_Click(sender As Object, e As EventArgs) Handles GroupAdd.Click
         Dim newgroupe_new As String = renamegroupe(ComboGroupes.Text)
         ' -------- le group n'existe pas encore 
         Dim newgroupe_old As String = " " + EditClient.tags + " "
@@ -461,7 +461,7 @@ Partial Public Class FormP
     End Sub
 
     ' --- supprimer un groupe
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim newgroupe As String = renamegroupe(ComboGroupes.Text)
         Dim I As Integer = 0
         While I < ListBoxGroupes.Items.Count
@@ -524,7 +524,7 @@ Partial Public Class FormP
     End Sub
 
     ' ---- dernier group utilisé
-    Private Sub ListBoxGroupes_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ListBoxGroupes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBoxGroupes.SelectedIndexChanged
         Try
             ' SelectedItem is Nothing when the selection is cleared; the resulting exception is
             ' ignored.
@@ -534,21 +534,21 @@ Partial Public Class FormP
         End Try
     End Sub
 
-    Private Sub PanelGroupes_Leave(sender As Object, e As EventArgs)
+    Private Sub PanelGroupes_Leave(sender As Object, e As EventArgs) Handles PanelGroupes.Leave
         PanelGroupes.Visible = False
 
     End Sub
 
-    Private Sub tendance_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub tendance_MouseMove(sender As Object, e As MouseEventArgs) Handles tendance.MouseMove
         PanelGroupes.Visible = False
     End Sub
 
-    Private Sub LabelG_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub LabelG_MouseMove(sender As Object, e As MouseEventArgs) Handles LabelG.MouseMove
         PanelGroupes.Visible = False
     End Sub
 
 
-    Private Sub Labelcommentaire_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Labelcommentaire_MouseMove(sender As Object, e As MouseEventArgs) Handles Labelcommentaire.MouseMove
         PanelGroupes.Visible = False
     End Sub
 
@@ -557,7 +557,7 @@ Partial Public Class FormP
         PanelGroupes.Visible = False
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         PanelGroupes.Visible = False
         ' Once every group has been removed, tags are reset to empty rather than left as spaces.
         If ListBoxGroupes.Items.Count = 0 Then
@@ -567,7 +567,7 @@ Partial Public Class FormP
     End Sub
 
 
-    Private Sub TextCommentaire_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub TextCommentaire_MouseMove(sender As Object, e As MouseEventArgs) Handles TextCommentaire.MouseMove
         PanelGroupes.Visible = False
     End Sub
 
@@ -664,7 +664,7 @@ Partial Public Class FormP
         End If
     End Sub
 
-    Private Sub AideWelreVelToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AideWelreVelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AideWelreVelTool.Click
         If LangageApplication = "it-IT" Then
             Try
                 System.Diagnostics.Process.Start("http://www.vendor.example/help_welrevel_crm_it.php")
@@ -692,7 +692,7 @@ Partial Public Class FormP
     End Sub
 
 
-    Private Sub PubCursor_Click(sender As Object, e As EventArgs)
+    Private Sub PubCursor_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         Try
             System.Diagnostics.Process.Start("http://www.workshop.example/welrevel.php")
         Catch ex As Exception
@@ -700,7 +700,7 @@ Partial Public Class FormP
         End Try
     End Sub
 
-    Private Sub DébloquerMonWelreVelToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DébloquerMonWelreVelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DebloquerMonWelreVel.Click
         Dim UnfrmLicence As New licensequest(Me)
         UnfrmLicence.Show()
 
@@ -710,7 +710,7 @@ Partial Public Class FormP
     ' *******************************************************************************
     '                               List Contact Non recent
     ' *******************************************************************************
-    Private Sub LstContactNonRecent_Click(sender As Object, e As EventArgs)
+    Private Sub LstContactNonRecent_Click(sender As Object, e As EventArgs) Handles LstContactNonRecent.Click
         ' Nothing is rebuilt when there are no contacts.
         If BaseClients.Count = 0 Then Return
         rechercheRecents()
@@ -718,7 +718,7 @@ Partial Public Class FormP
         modelstclient()
     End Sub
 
-    Private Sub SendMailPerso_Click(sender As Object, e As EventArgs)
+    Private Sub SendMailPerso_Click(sender As Object, e As EventArgs) Handles SendMailPerso.Click
         ' Only checks that an "@" is present. The pink background flags a missing one.
         If T_Mail.Text.IndexOf("@") = -1 Then
             T_Mail.BackColor = Color.Pink
@@ -736,7 +736,7 @@ Partial Public Class FormP
 
     ' ****************************** Options **********************************************
 
-    Private Sub OptionsGenerales_Click(sender As Object, e As EventArgs)
+    Private Sub OptionsGenerales_Click(sender As Object, e As EventArgs) Handles OptionsGenerales.Click
         ' Contacts and configuration are written to disk before the options window opens, so it
         ' works from the current saved state.
         SauvegardeClients(BaseClients, UserFolder + "\basecontact.xml")
@@ -746,7 +746,7 @@ Partial Public Class FormP
     End Sub
 
 
-    Private Sub LstContactNonRecent_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub LstContactNonRecent_MouseMove(sender As Object, e As MouseEventArgs) Handles LstContactNonRecent.MouseMove
         appliqueHelp(LstContactNonRecent, translate.MESS_resumecontact)
     End Sub
 
@@ -771,7 +771,7 @@ Partial Public Class FormP
         P_Help.Visible = True
         LabelHelp.Text = t
     End Sub
-    Private Sub PanelFooter_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub PanelFooter_MouseLeave(sender As Object, e As EventArgs) Handles PanelFooter.MouseLeave
         P_Help.Visible = False
         ' Parking the hint just past the footer width makes the next appliqueHelp call slide it in
         ' from the right.
@@ -784,7 +784,7 @@ Partial Public Class FormP
     ''' then jumps 150 px while more than 270 px right of the target, 60 px while more than 65 px
     ''' right, and finally 10, 5 and 1 px. Any overshoot is pulled back 1 px per tick.
     ''' </summary>
-    Private Sub TimerAnim_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerAnim_Tick(sender As Object, e As EventArgs) Handles TimerAnim.Tick
         If P_Help.Visible Then
             ' Only the parked position from PanelFooter_MouseLeave is above this bound, so each
             ' newly shown hint starts with the slow phase.
@@ -819,22 +819,64 @@ Partial Public Class FormP
     End Sub
 
 
-    Private Sub SendMailPerso_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub SendMailPerso_MouseMove(sender As Object, e As MouseEventArgs) Handles SendMailPerso.MouseMove
         appliqueHelpIN(SendMailPerso, translate.MESS_sendmail)
     End Sub
 
-    Private Sub Fidelite_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Fidelite_MouseMove(sender As Object, e As MouseEventArgs) Handles Fidelite.MouseMove
         appliqueHelpIN(Fidelite, translate.MESS_print_fidelite)
     End Sub
 
 
-    Private Sub LabelHelp_MouseHover(sender As Object, e As EventArgs)
+    Private Sub LabelHelp_MouseHover(sender As Object, e As EventArgs) Handles LabelHelp.MouseHover
         P_Help.Visible = True
     End Sub
 
 
 
-    Private Sub P_stat_Click(sender As Object, e As EventArgs)
+    Private Sub Lb_DateNaissance_CheckedChanged(sender As Object, e As EventArgs) Handles Lb_DateNaissance.CheckedChanged
+        T_DateNaissance.Visible = Lb_DateNaissance.Checked
+        If Not changeEnCours Then saveToElement()
+    End Sub
+
+    Private Sub T_DateNaissance_ValueChanged(sender As Object, e As EventArgs) Handles T_DateNaissance.ValueChanged
+        If Not changeEnCours Then saveToElement()
+    End Sub
+
+    ' --- client précédent / suivant, en sautant les clients supprimés
+    Private Sub LeftNavigue_Click(sender As Object, e As EventArgs) Handles LeftNavigue.Click
+        For i As Integer = ID_Client - 1 To 0 Step -1
+            If BaseClients.Item(i).issupp = 0 Then
+                saveToElement()
+                choseclient(BaseClients.Item(i))
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Sub RightNavigue_Click(sender As Object, e As EventArgs) Handles RightNavigue.Click
+        For i As Integer = ID_Client + 1 To BaseClients.Count - 1
+            If BaseClients.Item(i).issupp = 0 Then
+                saveToElement()
+                choseclient(BaseClients.Item(i))
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Sub Phonning_MouseMove(sender As Object, e As MouseEventArgs) Handles Phonning.MouseMove
+        appliqueHelp(Phonning, translate.MESS_Phonning)
+    End Sub
+
+    Private Sub P_stat_MouseMove(sender As Object, e As MouseEventArgs) Handles P_stat.MouseMove
+        appliqueHelp(P_stat, translate.MESS_stat)
+    End Sub
+
+    Private Sub FicheClient_MouseMove(sender As Object, e As MouseEventArgs) Handles FicheClient.MouseMove
+        appliqueHelpIN(FicheClient, translate.MESS_print_fiche_client)
+    End Sub
+
+    Private Sub P_stat_Click(sender As Object, e As EventArgs) Handles P_stat.Click
         If BaseClients.Count = 0 Then Return
 
         Dim formstat As New ChoixTypeStat

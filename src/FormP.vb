@@ -41,8 +41,8 @@ Partial Public Class FormP
     ''' Nothing until the first assignment.
     ''' </summary>
     Friend lastSearch As String
-    Private mem_suggest As String
-    Private mem_dossiers As String
+    Private mem_suggest As String = ""
+    Private mem_dossiers As String = ""
     Private future_x As Integer
 
     'Requise par le Concepteur Windows Form

@@ -138,6 +138,16 @@ Public Module Essai
         Return c
     End Function
 
+    ''' <summary>Raises a control's event as the user does, through its protected On... method.</summary>
+    Public Sub Declencher(cible As Object, evenement As String, Optional args As EventArgs = Nothing)
+        Appeler(cible, "On" & evenement, If(args, EventArgs.Empty))
+        Application.DoEvents()
+    End Sub
+
+    Public Function Souris() As MouseEventArgs
+        Return New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)
+    End Function
+
     ''' <summary>Calls a Private or Friend member of the form, as its event would.</summary>
     Public Function Appeler(cible As Object, nom As String, ParamArray args As Object()) As Object
         Dim m = cible.GetType().GetMethod(nom, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
