@@ -1,6 +1,8 @@
 Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
 Imports System.Xml
+Imports System.Drawing.Printing
+Imports System.IO
 
 Partial Public Class FormP
     Inherits System.Windows.Forms.Form
@@ -874,6 +876,66 @@ Partial Public Class FormP
 
     Private Sub FicheClient_MouseMove(sender As Object, e As MouseEventArgs) Handles FicheClient.MouseMove
         appliqueHelpIN(FicheClient, translate.MESS_print_fiche_client)
+    End Sub
+
+    ' ****************************** fidélité *****************************************
+
+    Private Sub GestFidelite_Click(sender As Object, e As EventArgs) Handles GestFidelite.Click
+        Dim points As Integer = Val(InputBox("Nombre de points utilisés par le client :", LabelPoints.Text, "0"))
+        If points <= 0 Then Exit Sub
+        ' Only the points the customer has can be used.
+        If points > EditClient.total_fidelite Then points = EditClient.total_fidelite
+        EditClient.delta_fidelite = EditClient.delta_fidelite - points
+        EditClient.histo_fidelite = EditClient.histo_fidelite & Date.Now.ToShortDateString & " : -" & points & " pts" & AppConfig.sl
+        EditClient.ismodif = True
+        refreshElements()
+    End Sub
+
+    Private Sub Fidelite_Click(sender As Object, e As EventArgs) Handles Fidelite.Click
+        ContextMenuB.Show(Fidelite, 0, Fidelite.Height)
+    End Sub
+
+    Private Sub CarteDeFidélitéToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CarteDeFidélitéToolStripMenuItem.Click
+        Dim doc As New PrintDocument
+        AddHandler doc.PrintPage, AddressOf CarteFidelite_PrintPage
+        Dim apercu As New PrintPreviewDialog
+        apercu.Document = doc
+        apercu.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Draws the card on a sheet of business cards. Positions are in hundredths of an inch: the
+    ''' column var_positionEtiquetteX (1 or 2) is at var_N1X or var_N2X, the row
+    ''' var_positionEtiquetteY is var_NY plus one step of var_EY per row above it.
+    ''' </summary>
+    Private Sub CarteFidelite_PrintPage(sender As Object, e As PrintPageEventArgs)
+        Dim x As Integer = AppConfig.var_N1X
+        If AppConfig.var_positionEtiquetteX = 2 Then x = AppConfig.var_N2X
+        Dim y As Integer = AppConfig.var_NY + (AppConfig.var_positionEtiquetteY - 1) * AppConfig.var_EY
+        Try
+            ' Read through a stream: Image.FromFile does not map the backslashes under Mono.
+            Dim fond As Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(UserFolder & "\themes\" & AppConfig.carte_image)))
+            e.Graphics.DrawImage(fond, x, y, 340, 190)
+        Catch ex As Exception
+            logError("CarteFidelite_PrintPage : " & ex.Message)
+        End Try
+        Dim pinceau As New SolidBrush(AppConfig.var_color)
+        e.Graphics.DrawString(EditClient.nom & " " & EditClient.prenom, New Font("Arial", 14, FontStyle.Bold), pinceau, x + 20, y + 60)
+        e.Graphics.DrawString(AppConfig.commentaire_carte_1, New Font("Arial", 10), pinceau, x + 20, y + 110)
+        e.Graphics.DrawString(AppConfig.commentaire_carte_2, New Font("Arial", 10), pinceau, x + 20, y + 140)
+    End Sub
+
+    Private Sub P_edit_transactions_Click(sender As Object, e As EventArgs) Handles P_edit_transactions.Click
+        transac.modeEdition = Not transac.modeEdition
+        transac.chargeNotes()
+        refreshElements()
+    End Sub
+
+    Private Sub AlerteImage_Click(sender As Object, e As EventArgs) Handles AlerteImage.Click
+        EditClient.have_alerte = Not EditClient.have_alerte
+        EditClient.ismodif = True
+        chargeface()
+        If translate.faP IsNot Nothing Then translate.faP.rechercheAlertes()
     End Sub
 
     Private Sub P_stat_Click(sender As Object, e As EventArgs) Handles P_stat.Click

@@ -25,6 +25,9 @@ Partial Class lignetransac
         Me.LabelNote = New System.Windows.Forms.Label
         Me.LabelValue = New System.Windows.Forms.Label
         Me.BtnSupp = New System.Windows.Forms.Button
+        Me.T_Libelle = New System.Windows.Forms.TextBox
+        Me.T_Valeur = New System.Windows.Forms.TextBox
+        Me.CheckRegle = New System.Windows.Forms.CheckBox
         Me.SuspendLayout()
         '
         'LabelNote
@@ -55,11 +58,39 @@ Partial Class lignetransac
         Me.BtnSupp.TabIndex = 2
         Me.BtnSupp.Text = "X"
         '
+        'T_Libelle
+        '
+        Me.T_Libelle.Location = New System.Drawing.Point(4, 4)
+        Me.T_Libelle.Name = "T_Libelle"
+        Me.T_Libelle.Size = New System.Drawing.Size(180, 20)
+        Me.T_Libelle.TabIndex = 3
+        Me.T_Libelle.Visible = False
+        '
+        'T_Valeur
+        '
+        Me.T_Valeur.Location = New System.Drawing.Point(190, 4)
+        Me.T_Valeur.Name = "T_Valeur"
+        Me.T_Valeur.Size = New System.Drawing.Size(40, 20)
+        Me.T_Valeur.TabIndex = 4
+        Me.T_Valeur.Visible = False
+        '
+        'CheckRegle
+        '
+        Me.CheckRegle.AutoSize = True
+        Me.CheckRegle.Location = New System.Drawing.Point(233, 6)
+        Me.CheckRegle.Name = "CheckRegle"
+        Me.CheckRegle.Size = New System.Drawing.Size(15, 14)
+        Me.CheckRegle.TabIndex = 5
+        Me.CheckRegle.Visible = False
+        '
         'lignetransac
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
+        Me.Controls.Add(Me.CheckRegle)
+        Me.Controls.Add(Me.T_Valeur)
+        Me.Controls.Add(Me.T_Libelle)
         Me.Controls.Add(Me.BtnSupp)
         Me.Controls.Add(Me.LabelValue)
         Me.Controls.Add(Me.LabelNote)
@@ -71,5 +102,8 @@ Partial Class lignetransac
     Friend WithEvents LabelNote As System.Windows.Forms.Label
     Friend WithEvents LabelValue As System.Windows.Forms.Label
     Friend WithEvents BtnSupp As System.Windows.Forms.Button
+    Friend WithEvents T_Libelle As System.Windows.Forms.TextBox
+    Friend WithEvents T_Valeur As System.Windows.Forms.TextBox
+    Friend WithEvents CheckRegle As System.Windows.Forms.CheckBox
 
 End Class

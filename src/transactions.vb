@@ -4,6 +4,8 @@
 ''' </summary>
 Public Class transactions
     Friend EditClient As Cclient
+    ''' <summary>Set by P_edit_transactions: the rows are shown as text boxes.</summary>
+    Friend modeEdition As Boolean
 
     Private Sub traductionChamps()
         If (LangageApplication.IndexOf("FR") <> -1) Then
@@ -100,6 +102,7 @@ Public Class transactions
             tr.LabelValue.Text = note1.valu
             tr.Top = top1
             tr.ID_Nt = note1.ID
+            If modeEdition Then tr.Editer(note1)
             tr.BorderStyle = BorderStyle.None
             PanelAllnotes.Controls.Add(tr)
             tr.Width = PanelAllnotes.Width - 17
