@@ -938,6 +938,21 @@ Partial Public Class FormP
         If translate.faP IsNot Nothing Then translate.faP.rechercheAlertes()
     End Sub
 
+    Private Sub FicheClient_Click(sender As Object, e As EventArgs) Handles FicheClient.Click
+        saveToElement()
+        Dim nom_fichier As String = UserFolder & "\Temp\FicheClient.pdf"
+        Dim fiche As New Cls_FicheClients(Me, EditClient)
+        fiche.realiseFicheClientPDF(nom_fichier)
+        Try
+            Dim replace As New System.Diagnostics.Process()
+            replace.StartInfo.FileName = nom_fichier
+            replace.Start()
+            replace.Close()
+        Catch ex As Exception
+            MsgBox("Erreur Ouverture Fichier !! Fichier déjà ouvert ???")
+        End Try
+    End Sub
+
     Private Sub P_stat_Click(sender As Object, e As EventArgs) Handles P_stat.Click
         If BaseClients.Count = 0 Then Return
 

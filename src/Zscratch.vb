@@ -1,13 +1,3 @@
-Public Class Cls_Stat
-    Sub New(f As FormP)
-    End Sub
-    Sub realiseStatististiquesPDF()
-    End Sub
-    Sub listeClientsPDF()
-    End Sub
-    Sub listeClientsDate()
-    End Sub
-End Class
 Public Class EditionAvanceMail
     Inherits Form
     Friend TextMessage As New TextBox

@@ -97,6 +97,22 @@ Public Module Essai
     ''' once the splash screen's timer has opened it. Call it from within SurUI.
     ''' </summary>
     Public Function Demarrer() As FormP
+        ' The program reads its own files (conseils.xml, deco_stat, themes, nl_themes) from
+        ' Application.StartupPath, which is the test host's folder here: they are copied there.
+        Dim depuis = AppDomain.CurrentDomain.BaseDirectory
+        For Each fichier In {"conseils.xml"}.Concat(Directory.GetFiles(depuis, "*.*", SearchOption.AllDirectories).Where(Function(p) p.Contains("_stat/") Or p.Contains("themes/")).Select(Function(p) p.Substring(depuis.Length).TrimStart("/"c)))
+            Dim vers = Path.Combine(Application.StartupPath, fichier)
+            Directory.CreateDirectory(Path.GetDirectoryName(vers))
+            If Not File.Exists(vers) Then File.Copy(Path.Combine(depuis, fichier), vers)
+        Next
+        ' A new process starts with the modules' first values.
+        AppConfig.var_fidelitee = 2
+        AppConfig.var_devise = "€"
+        AppConfig.alertes = False
+        AppConfig.base_distante = False
+        AppConfig.edittransac = True
+        AppConfig.VersionNumber = 0
+        WriteUserFolder.mem_transaction = ""
         Messages.Clear()
         Reponse = DialogResult.Yes
         translate.FoP = Nothing

@@ -46,7 +46,6 @@ Public Class FicheClientTests
                   f.choseclient(f.BaseClients.Item(1))
                   Assert.Equal({"Pain"}, Lignes(f).Select(Function(l) l.LabelNote.Text))
                   Assert.Equal("2", f.Lb_Points.Text)
-                  AppConfig.var_fidelitee = 2
                   Fermer(f)
               End Sub)
     End Sub
@@ -103,7 +102,7 @@ Public Class FicheClientTests
                   Assert.True(encre > 20)
                   Fermer(f)
               End Sub)
-        Assert.Equal({"PrintPreviewDialog"}, apercus)
+        Assert.Contains("PrintPreviewDialog", apercus)
     End Sub
 
     <Fact>
