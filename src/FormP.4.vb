@@ -953,6 +953,11 @@ Partial Public Class FormP
         End Try
     End Sub
 
+    Private Sub Phonning_Click(sender As Object, e As EventArgs) Handles Phonning.Click
+        Dim f As New PhoningList
+        f.Show()
+    End Sub
+
     Private Sub P_stat_Click(sender As Object, e As EventArgs) Handles P_stat.Click
         If BaseClients.Count = 0 Then Return
 

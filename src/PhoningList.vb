@@ -55,7 +55,7 @@ Public Class PhoningList
                 ' Strips the folder prefix and then the separator, so
                 ' "<UserFolder>\phoning\client.xml" gives "client.xml".
                 Dim FilName As String = Mid(entree, Len(WriteUserFolder.UserFolder & "\phoning") + 1)
-                FilName = Replace(FilName, "\", "")
+                FilName = Replace(Replace(FilName, "\", ""), "/", "")
 
                 ' File.Exists skips subfolders, and the ".xml" test matches anywhere in the name,
                 ' not only at the end.

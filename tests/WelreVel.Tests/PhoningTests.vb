@@ -1,0 +1,53 @@
+''' <summary>The call lists, opened from the footer.</summary>
+Public Class PhoningTests
+
+    <Fact>
+    Public Sub UneListeSeCreeSeTravailleEtSeSupprime()
+        Dim vip1 = Client("Martin", "Paul", "paul@example.org")
+        vip1.tags = "Vip "
+        Dim vip2 = Client("Durand", "Anne", "anne@example.org")
+        vip2.tags = "Vip Amis "
+        Dim d = DossierAvecClients(vip1, Client("Petit", "Luc", "luc@example.org"), vip2)
+        Dim fichier = CRM(d) & "/phoning/Rappels.xml"
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  AppConfig.var_phoning = ""
+                  Declencher(f.Phonning, "Click")
+                  Attendre(500)
+                  Dim liste = Application.OpenForms.OfType(Of PhoningList).Single()
+                  ' Sans gestionnaire de fenêtres, Xvfb n'active pas la fenêtre : on le fait comme lui.
+                  Declencher(liste, "Activated")
+                  Dim nouvelle = Application.OpenForms.OfType(Of NewListe).Single()
+                  nouvelle.TextName.Text = "Rappels"
+                  nouvelle.RadioChoice2.Checked = True
+                  nouvelle.ListBoxGroupes.SelectedItem = "Vip"
+                  nouvelle.BtnOK.PerformClick()
+                  Assert.Equal(2, PhoningOuvrir.OuvrirPhoningList(fichier).Count)
+                  Assert.Equal({"Rappels"}, liste.ComboPhoning.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+                  Assert.Equal("Rappels", liste.ComboPhoning.Text)
+                  Dim lignes = liste.PanelListe.Controls.OfType(Of UserCall).ToList()
+                  Assert.Equal({"MARTIN PAUL", "DURAND ANNE"}, lignes.Select(Function(l) l.NomPrenom.Text))
+                  Attendre(300)
+
+                  Declencher(lignes(1).RecentTouch, "Click")
+                  lignes(1).TextCommentaire.Text = "Rappeler lundi"
+                  Declencher(lignes(1).TextCommentaire, "KeyUp", New KeyEventArgs(Keys.I))
+                  liste.Close()
+
+                  Declencher(f.Phonning, "Click")
+                  Attendre(300)
+                  liste = Application.OpenForms.OfType(Of PhoningList).Single()
+                  Declencher(liste, "Activated")
+                  Assert.Empty(Application.OpenForms.OfType(Of NewListe))
+                  Dim anne = liste.PanelListe.Controls.OfType(Of UserCall).Last()
+                  Assert.Equal(1, anne.obj_Client.intouch)
+                  Assert.Equal("Rappeler lundi", anne.TextCommentaire.Text)
+
+                  Declencher(liste.DeleteList, "Click")
+                  Assert.False(File.Exists(fichier))
+                  Assert.Empty(liste.ComboPhoning.Items)
+                  liste.Close()
+                  Fermer(f)
+              End Sub)
+    End Sub
+End Class
