@@ -958,6 +958,29 @@ Partial Public Class FormP
         f.Show()
     End Sub
 
+    ' ****************************** Import Export *****************************************
+
+    Private Sub ExportToExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToExcelToolStripMenuItem.Click
+        ToExcel.SaveToExcel()
+    End Sub
+
+    Private Sub ImporterUnCSVToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImporterUnCSVToolStripMenuItem.Click
+        ToExcel.ImportCSV()
+    End Sub
+
+    Private Sub VoirLesSauvegardeDeBaseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VoirLesSauvegardeDeBaseToolStripMenuItem.Click
+        Try
+            System.Diagnostics.Process.Start(UserFolder & "\backup")
+        Catch ex As Exception
+            MsgBox("Sauvegardes : " & UserFolder & "\backup")
+        End Try
+    End Sub
+
+    Private Sub RecupererLesUtilisateursWeb_Click(sender As Object, e As EventArgs) Handles RecupererLesUtilisateursWeb.Click
+        Dim frmRecup As New recupConnect(Me)
+        frmRecup.Show()
+    End Sub
+
     Private Sub P_stat_Click(sender As Object, e As EventArgs) Handles P_stat.Click
         If BaseClients.Count = 0 Then Return
 

@@ -28,4 +28,53 @@ Module ToExcel
 
     End Sub
 
+    ''' <summary>
+    ''' Reads a file of the export's own format (its header line, then one customer per line) and
+    ''' adds the customers as recupConnect adds those of the web site: the ones already in the base
+    ''' and the mails without @ are skipped, the licence limits are the same.
+    ''' </summary>
+    Public Sub ImportCSV()
+        If NumberContact > 30 And VersionNumber = 0 Then
+            MsgBox(versionLightLimit)
+            Exit Sub
+        End If
+        If NumberContact > 100 And VersionNumber = 5 Then
+            MsgBox(versionLittleLimit)
+            Exit Sub
+        End If
+        If NumberContact > 350 And VersionNumber = 1 Then
+            MsgBox(versionStartLimit)
+            Exit Sub
+        End If
+
+        Dim fic As New OpenFileDialog
+        fic.Filter = "CSV (*.csv)|*.csv"
+        fic.FileName = ""
+        fic.Title = "Import a csv file"
+        fic.ShowDialog()
+        If fic.FileName = "" Then Exit Sub
+        Dim lignes() As String = My.Computer.FileSystem.ReadAllText(fic.FileName).Replace(vbCr, "").Split(vbLf)
+        fic.Dispose()
+
+        ' The first line is the header.
+        For i As Integer = 1 To lignes.Length - 1
+            If lignes(i).Trim <> "" Then
+                Dim champs() As String = (lignes(i) & ";;;;;;;;").Split(";"c)
+                Dim c As New Cclient
+                c.nom = champs(0) : c.prenom = champs(1) : c.mail = champs(2)
+                c.tel = champs(3) : c.port = champs(4) : c.batiment = champs(5)
+                c.adresse = champs(6) : c.codepostal = champs(7) : c.commune = champs(8)
+                If Not FoP.BaseClients.isAlwaysHere(c.mail, c.nom, c.prenom) And (c.mail.Trim = "" Or c.mail.IndexOf("@") <> -1) Then
+                    c.isnew = True
+                    FoP.BaseClients.Add(c)
+                End If
+            End If
+        Next
+
+        FoP.lastSearch = ""
+        FoP.modelstclient()
+        SauvegardeClients(FoP.BaseClients, UserFolder & "\basecontact.xml")
+        NumberContact = FoP.BaseClients.Count
+    End Sub
+
 End Module

@@ -71,6 +71,16 @@ Public Module Essai
         Next
     End Sub
 
+    ''' <summary>The next file dialogs are answered with this path, typed and confirmed.</summary>
+    Public Sub ChoisirFichier(chemin As String)
+        AutreDialogue = Sub(d)
+                            Dim dialogue = d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d)
+                            Dim champ = Function(nom As String) GetType(FileDialog).GetField(nom, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogue)
+                            CType(champ("fileNameComboBox"), ComboBox).Text = chemin
+                            CType(champ("openSaveButton"), Button).PerformClick()
+                        End Sub
+    End Sub
+
     ''' <summary>Pumps the UI thread's messages for the given time.</summary>
     Public Sub Attendre(millisecondes As Integer)
         Dim fin = Date.Now.AddMilliseconds(millisecondes)
