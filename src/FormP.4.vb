@@ -981,6 +981,11 @@ Partial Public Class FormP
         frmRecup.Show()
     End Sub
 
+    Private Sub RechercheAvance_Click(sender As Object, e As EventArgs) Handles RechercheAvance.Click
+        RechercheAvan = New Global.WelreVel.RechercheAvance
+        RechercheAvan.Show()
+    End Sub
+
     Private Sub P_stat_Click(sender As Object, e As EventArgs) Handles P_stat.Click
         If BaseClients.Count = 0 Then Return
 

@@ -22,7 +22,3 @@ Public Class licensequest
     Sub New(f As FormP)
     End Sub
 End Class
-Public Class RechercheAvanceUserControl
-    Inherits UserControl
-    Friend ListBoxGroupes As New ListBox
-End Class
