@@ -12,13 +12,3 @@ Public Class Form_NL
     Sub ListeThemes()
     End Sub
 End Class
-Public Class OptionsWelreVel
-    Inherits Form
-    Sub New(f As FormP)
-    End Sub
-End Class
-Public Class licensequest
-    Inherits Form
-    Sub New(f As FormP)
-    End Sub
-End Class

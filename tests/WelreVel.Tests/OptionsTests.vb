@@ -1,0 +1,117 @@
+''' <summary>The options, licence and alerts windows, and the shared-base sync.</summary>
+Public Class OptionsTests
+
+    <Fact>
+    Public Sub LesOptionsSontEnregistreesEtRelues()
+        Dim d = DossierAvecClients(Client("Martin", "Paul", "paul@example.org"))
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  f.OptionsGenerales.PerformClick()
+                  Dim o = Application.OpenForms.OfType(Of OptionsWelreVel).Single()
+                  Assert.Equal("€", o.T_devise.Text)
+                  o.T_devise.Text = "CHF"
+                  o.T_fidelitee.Text = "5"
+                  o.CheckPoints.Checked = False
+                  o.ComboLangue.SelectedItem = "de-DE"
+                  ' Sous le niveau PRO, la base partagée ne s'active pas.
+                  o.CheckBaseDistante.Checked = True
+                  Assert.False(o.CheckBaseDistante.Checked)
+                  Assert.Equal(translate.MESS_ProOnly, Messages.Last())
+                  o.BtnOK.PerformClick()
+                  Assert.False(f.Panel_Fidelite.Visible)
+                  Assert.True(f.PanelListe.Visible)
+                  Fermer(f)
+              End Sub)
+        Assert.Contains("<var_devise>CHF</var_devise>", File.ReadAllText(CRM(d) & "/AppConfig.xml"))
+        Assert.Equal("de-DE", File.ReadAllText(CRM(d) & "/loca.txt"))
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  Assert.Equal("CHF", AppConfig.var_devise)
+                  Assert.Equal(5.0!, AppConfig.var_fidelitee)
+                  Assert.False(AppConfig.affichePointsFidelite)
+                  Assert.False(AppConfig.base_distante)
+                  Assert.Equal("de-DE", AppConfig.LangageApplication)
+                  AppConfig.affichePointsFidelite = True
+                  Fermer(f)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UneMauvaiseCleLaisseLeNiveauLight()
+        Dim d = DossierAvecClients(Client("Martin", "Paul", "paul@example.org"))
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  f.DebloquerMonWelreVel.PerformClick()
+                  Dim l = Application.OpenForms.OfType(Of licensequest).Single()
+                  l.TextNom.Text = "Boulangerie Dupont"
+                  l.TextCle.Text = "cle-inconnue-1234"
+                  l.BtnValider.PerformClick()
+                  Fermer(f)
+              End Sub)
+        Assert.Equal({"cle-inconnue-1234", "Boulangerie Dupont"}, File.ReadAllLines(CRM(d) & "/rearprog.sto"))
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  Assert.Equal(0, AppConfig.VersionNumber)
+                  Assert.EndsWith("VERSION LIGHT", f.Text)
+                  Assert.False(f.navigueData.Visible)
+                  Fermer(f)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LaFenetreDesAlertesListeEtOuvreLesClients()
+        Dim anne = Client("Durand", "Anne", "anne@example.org")
+        anne.have_alerte = True
+        anne.date_alerte = Date.Today.AddDays(3)
+        Dim d = DossierAvecClients(Client("Martin", "Paul", "paul@example.org"), anne)
+        File.WriteAllText(CRM(d) & "/AppConfig.xml", "<ddata><data><alertes>True</alertes></data></ddata>")
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  Dim alertes = translate.faP
+                  Assert.True(alertes.Visible)
+                  Dim lignes = alertes.PanelListe.Controls.OfType(Of contact_alerte).ToList()
+                  Assert.Equal({"Durand Anne"}, lignes.Select(Function(l) l.LabelNOMPRENOM.Text))
+                  Declencher(lignes(0).LabelNOMPRENOM, "Click")
+                  Assert.Equal("Durand", f.T_Nom.Text)
+                  Fermer(f)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LaSynchroFusionneLesClientsNouveauxEtModifies()
+        Dim paul = Client("Martin", "Paul", "paul@example.org")
+        Dim d = DossierAvecClients(paul)
+        Dim partagee = Path.Combine(d, "partagee.xml")
+        Dim basePartagee As New Cclients
+        basePartagee.Add(Client("Martin", "Paul", "paul@example.org"))
+        basePartagee.Item(0).ID = paul.ID
+        basePartagee.Add(Client("Autre", "Poste", "autre@example.org"))
+        ModuleEnregistrement.SauvegardeClients(basePartagee, partagee)
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  f.choseclient(f.BaseClients.Item(0))
+                  f.T_Ville.Text = "Nantes"
+                  Declencher(f.T_Ville, "Leave")
+                  f.transac.TransacCombo.Text = "Vin"
+                  f.transac.transacvalue.Text = "12"
+                  f.transac.BtnAdd.PerformClick()
+                  Declencher(f.PaddNC, "Click")
+                  f.T_Nom.Text = "Neuf"
+                  f.T_Mail.Text = "neuf@example.org"
+                  f.BtnAddValid.PerformClick()
+
+                  AppConfig.connexion_base = partagee
+                  Dim s As New Synchro
+                  s.TimerExecute.Enabled = False
+                  Appeler(s, "Synchro_All")
+                  s.TimerClose.Enabled = False
+                  Assert.Contains("Syncr OK", s.TextLog.Text)
+                  s.Dispose()
+                  Fermer(f)
+              End Sub)
+        Dim fusion = ModuleOuvrir.OuvrirClients(partagee)
+        Assert.Equal({"Martin", "Autre", "Neuf"}, Enumerable.Range(0, fusion.Count).Select(Function(i) fusion.Item(i).nom))
+        Assert.Equal("Nantes", fusion.Item(0).commune)
+        Assert.Equal("Vin", fusion.Item(0).notes.Item(0).commentaire)
+    End Sub
+End Class
