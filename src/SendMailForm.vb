@@ -245,6 +245,7 @@ Public Class SendMailForm
                         ' the test mail.
                         If NomClient = "" Then NomClient = ch.nom
                         If PrenomClient = "" Then PrenomClient = ch.prenom
+                        If CityClient = "" Then CityClient = ch.commune
                         MailsClient.Add(ch)
                     End If
 

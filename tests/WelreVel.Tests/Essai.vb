@@ -115,6 +115,10 @@ Public Module Essai
             Directory.CreateDirectory(Path.GetDirectoryName(vers))
             If Not File.Exists(vers) Then File.Copy(Path.Combine(depuis, fichier), vers)
         Next
+        ' The windows a failed test left open would be found by this one.
+        For Each autre In Application.OpenForms.Cast(Of Form).ToList()
+            autre.Close()
+        Next
         ' A new process starts with the modules' first values.
         AppConfig.var_fidelitee = 2
         AppConfig.var_devise = "€"
