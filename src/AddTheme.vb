@@ -133,7 +133,7 @@ Public Class addTheme
     Function Nomfichier(ByVal nomcomplet As String) As String
         'controle de l'existence de nomcomplet
         If Dir(nomcomplet) <> "" Then
-            Dim tabAd As String() = Split(nomcomplet, "\", -1, CompareMethod.Text)
+            Dim tabAd As String() = Split(nomcomplet.Replace("/", "\"), "\", -1, CompareMethod.Text)
             Return tabAd(UBound(tabAd))
         Else
             MsgBox("Le fichier n'existe pas : " & nomcomplet)

@@ -295,7 +295,7 @@ Module WriteUserFolder
     Public Function Nomfichier(ByVal nomcomplet As String) As String
         If Dir(nomcomplet) <> "" Then
             Dim tablist() As String
-            tablist = Split(nomcomplet, "\", -1, CompareMethod.Text)
+            tablist = Split(nomcomplet.Replace("/", "\"), "\", -1, CompareMethod.Text)
             Return tablist(UBound(tablist))
         Else
             MsgBox("Le fichier n'existe pas : " & nomcomplet)
