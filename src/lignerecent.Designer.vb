@@ -30,7 +30,7 @@ Partial Class lignerecent
         Me.LabelNote.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LabelNote.Location = New System.Drawing.Point(4, 4)
         Me.LabelNote.Name = "LabelNote"
-        Me.LabelNote.Size = New System.Drawing.Size(222, 19)
+        Me.LabelNote.Size = New System.Drawing.Size(216, 19)
         Me.LabelNote.TabIndex = 0
         Me.LabelNote.Text = "Label1"
         Me.LabelNote.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -44,7 +44,7 @@ Partial Class lignerecent
         Me.Controls.Add(Me.LabelNote)
         Me.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Name = "lignerecent"
-        Me.Size = New System.Drawing.Size(230, 28)
+        Me.Size = New System.Drawing.Size(226, 28)
         Me.ResumeLayout(False)
 
     End Sub

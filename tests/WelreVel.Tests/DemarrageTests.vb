@@ -7,6 +7,8 @@ Public Class DemarrageTests
                   Dim f = Demarrer()
                   Assert.NotNull(f)
                   Assert.True(f.BtnAddValid.Visible)
+                  ' Under Mono the form is scaled to its font: the button must stay above the footer.
+                  Assert.True(f.GroupBoxL.Top + f.BtnAddValid.Bottom <= f.PanelFooter.Top)
                   Assert.False(f.PanelListe.Visible)
                   Assert.Contains("VERSION LIGHT", f.Text)
                   Fermer(f)
