@@ -847,23 +847,23 @@ Partial Public Class FormP
 
     ' --- client précédent / suivant, en sautant les clients supprimés
     Private Sub LeftNavigue_Click(sender As Object, e As EventArgs) Handles LeftNavigue.Click
-        For i As Integer = ID_Client - 1 To 0 Step -1
-            If BaseClients.Item(i).issupp = 0 Then
-                saveToElement()
-                choseclient(BaseClients.Item(i))
-                Exit Sub
-            End If
-        Next
+        naviguer(-1)
     End Sub
 
     Private Sub RightNavigue_Click(sender As Object, e As EventArgs) Handles RightNavigue.Click
-        For i As Integer = ID_Client + 1 To BaseClients.Count - 1
+        naviguer(1)
+    End Sub
+
+    Private Sub naviguer(ByVal sens As Integer)
+        Dim i As Integer = ID_Client + sens
+        While i >= 0 And i < BaseClients.Count
             If BaseClients.Item(i).issupp = 0 Then
                 saveToElement()
                 choseclient(BaseClients.Item(i))
                 Exit Sub
             End If
-        Next
+            i = i + sens
+        End While
     End Sub
 
     Private Sub Phonning_MouseMove(sender As Object, e As MouseEventArgs) Handles Phonning.MouseMove

@@ -60,7 +60,7 @@ Public Class Form_NL
         Dessine(e.Graphics, str_sub_title3, f_SubTitle3, Theme.sub_title3)
         For Each c In {"col_1", "col_2", "col_3", "col_4", "col_5", "col_6"}
             Dim r As Rectangle = Theme.getRectangleByTitle(c)
-            Dim parties() As String = (texteZone(c) & slspe & slspe).Split(slspe)
+            Dim parties() As String = partiesCol(texteZone(c))
             Dim tete As Integer = f_Content_t.NLSize + 6
             e.Graphics.DrawString(parties(0), f_Content_t.getFont, f_Content_t.getSolidBrush, New RectangleF(r.X, r.Y, r.Width, tete), f_Content_t.getFormatContent)
             e.Graphics.DrawString(parties(1), f_Content.getFont, f_Content.getSolidBrush, New RectangleF(r.X, r.Y + tete, r.Width, r.Height - 2 * tete), f_Content.getFormatContent)
@@ -88,6 +88,11 @@ Public Class Form_NL
         Return ""
     End Function
 
+    ''' <summary>A col's heading, text and link; the missing parts are empty.</summary>
+    Private Function partiesCol(col As String) As String()
+        Return (col & slspe & slspe).Split(slspe)
+    End Function
+
     Private Function fontZone(z As String) As C_FONT_NL
         Select Case z
             Case "title" : Return f_Title
@@ -105,7 +110,7 @@ Public Class Form_NL
         zone = ""
         LabelZone.Text = z
         If z.StartsWith("col_") Then
-            Dim parties() As String = (texteZone(z) & slspe & slspe).Split(slspe)
+            Dim parties() As String = partiesCol(texteZone(z))
             TextZone.Text = parties(0) & sl & parties(1) & sl & parties(2)
         Else
             TextZone.Text = texteZone(z)
@@ -179,7 +184,7 @@ Public Class Form_NL
         Dim cols() As String = {col_1, col_2, col_3, col_4, col_5, col_6}
         For i As Integer = 0 To 5
             If i Mod 2 = 0 Then h &= "<tr>"
-            Dim parties() As String = (cols(i) & slspe & slspe).Split(slspe)
+            Dim parties() As String = partiesCol(cols(i))
             h &= "<td valign='top'><div style='" & f_Content_t.toCss & "'>" & parties(0) & "</div>"
             h &= "<div style='" & f_Content.toCss & "'>" & parties(1).Replace(sl, "<br />") & "</div>"
             h &= "<a href='" & parties(2) & "'>" & parties(2) & "</a></td>"
