@@ -495,7 +495,7 @@ Partial Class FormP
         '
         Me.BtnAddValid.Cursor = System.Windows.Forms.Cursors.Hand
         Me.BtnAddValid.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
-        Me.BtnAddValid.Location = New System.Drawing.Point(239, 335)
+        Me.BtnAddValid.Location = New System.Drawing.Point(239, 361)
         Me.BtnAddValid.Name = "BtnAddValid"
         Me.BtnAddValid.Size = New System.Drawing.Size(159, 23)
         Me.BtnAddValid.TabIndex = 11

@@ -7,8 +7,15 @@ Public Class DemarrageTests
                   Dim f = Demarrer()
                   Assert.NotNull(f)
                   Assert.True(f.BtnAddValid.Visible)
-                  ' Under Mono the form is scaled to its font: the button must stay above the footer.
-                  Assert.True(f.GroupBoxL.Top + f.BtnAddValid.Bottom <= f.PanelFooter.Top)
+                  ' With "Microsoft Sans Serif" aliased to Liberation Sans the form keeps its designed
+                  ' size: these controls lie inside the window, and the card's ones above the footer.
+                  Dim fenetre = f.RectangleToScreen(f.ClientRectangle)
+                  Dim pied = f.PanelFooter.Parent.RectangleToScreen(f.PanelFooter.Bounds)
+                  For Each c As Control In {f.Phonning, f.P_stat, f.LinkLabelSuppClient, f.BtnAddValid}
+                      Dim r = c.Parent.RectangleToScreen(c.Bounds)
+                      Assert.True(fenetre.Contains(r), c.Name & " " & r.ToString())
+                      If c.Parent IsNot f.PanelFooter Then Assert.False(r.IntersectsWith(pied), c.Name & " " & r.ToString())
+                  Next
                   Assert.False(f.PanelListe.Visible)
                   Assert.Contains("VERSION LIGHT", f.Text)
                   Fermer(f)

@@ -77,32 +77,30 @@ Public Class FicheClientTests
     <Fact>
     Public Sub LaCarteDeFideliteSImprimeAuNomDuClient()
         DossierAvecClients(Client("Martin", "Paul", "paul@example.org"))
-        Dim apercus As New List(Of String)
+        Dim page As Image = Nothing
         SurUI(Sub()
                   Dim f = Demarrer()
                   f.choseclient(f.BaseClients.Item(0))
                   Declencher(f.Fidelite, "Click")
                   Assert.True(f.ContextMenuB.Visible)
                   f.ContextMenuB.Close()
+                  ' The page that the preview shows, drawn for the default printer (CUPS' PDF queue).
                   AutreDialogue = Sub(d)
-                                      apercus.Add(d.GetType().Name)
+                                      Dim apercu As New PreviewPrintController
+                                      CType(d, PrintPreviewDialog).Document.PrintController = apercu
+                                      CType(d, PrintPreviewDialog).Document.Print()
+                                      page = apercu.GetPreviewPageInfo()(0).Image
                                       d.Close()
                                   End Sub
                   f.CarteDeFidélitéToolStripMenuItem.PerformClick()
                   AutreDialogue = Nothing
-
-                  Dim page As New Bitmap(850, 1100)
-                  Using g = Graphics.FromImage(page)
-                      g.Clear(Color.White)
-                      Appeler(f, "CarteFidelite_PrintPage", Nothing, New PrintPageEventArgs(g, New Rectangle(0, 0, 850, 1100), New Rectangle(0, 0, 850, 1100), Nothing))
-                  End Using
-                  ' Colonne 2, ligne 5 : le nom est écrit à partir de (405 + 20, 83 + 4 * 196 + 60).
-                  Dim encre = Aggregate x In Enumerable.Range(425, 150), y In Enumerable.Range(927, 20)
-                              Where page.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Into Count()
-                  Assert.True(encre > 20)
                   Fermer(f)
               End Sub)
-        Assert.Contains("PrintPreviewDialog", apercus)
+        Dim b As New Bitmap(page)
+        ' Colonne 2, ligne 5 : le nom est écrit à partir de (405 + 20, 83 + 4 * 196 + 60).
+        Dim encre = Aggregate x In Enumerable.Range(425, 150), y In Enumerable.Range(927, 20)
+                    Where b.GetPixel(x, y).A <> 0 AndAlso b.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Into Count()
+        Assert.True(encre > 20, encre.ToString())
     End Sub
 
     <Fact>

@@ -70,12 +70,12 @@ Public Class NewsletterTests
                       AppConfig.p_smtpPort = CStr(smtp.Port)
                       AppConfig.p_isSsl = "False"
                       Dim nl = Ouvrir(f)
-                      ModuleParamNL.str_sub_title = "Pour vous {surname} {name}"
+                      ModuleParamNL.str_sub_title = "Été : pour vous {surname} {name}"
                       nl.BtnEnvoyer.PerformClick()
                       Dim m = Application.OpenForms.OfType(Of SendMailForm).Single()
                       Dim html = m.TextMail.Text
                       Assert.Contains(AppConfig.dossH & "Red_Deco.jpg", html)
-                      Assert.Contains("Pour vous {surname} {name}", html)
+                      Assert.Contains("Été : pour vous {surname} {name}", html)
                       Assert.Contains(ModuleParamNL.str_title, html)
                       Assert.Contains(translate.MESS_basdenewsletter, html)
                       Assert.Contains(ModuleParamNL.TextLinkNL, html)
@@ -88,9 +88,9 @@ Public Class NewsletterTests
             Assert.True(File.Exists(CRM(d) & "/ExportHtmlImg/Red_Deco.jpg"))
             Dim recus = smtp.Recus()
             Assert.Equal(2, recus.Count)
-            Assert.Contains("Pour vous Paul Martin", recus(0))
+            Assert.Contains("Été : pour vous Paul Martin", recus(0))
             Assert.StartsWith("anne@example.org", recus(1))
-            Assert.Contains("Pour vous Anne Durand", recus(1))
+            Assert.Contains("Été : pour vous Anne Durand", recus(1))
         End Using
     End Sub
 End Class

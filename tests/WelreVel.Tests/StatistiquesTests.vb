@@ -38,9 +38,9 @@ Public Class StatistiquesTests
                   Dim f = Demarrer()
                   Choisir(f, Function(c) c.BtnTrancheAges)
                   Dim age = TextePDF(temp & "RepartAge.pdf")
-                  Assert.Matches("20 - 39 years\s+20 %\s+40[.,]00", age)
-                  Assert.Matches("40 - 59 years\s+50 %\s+100[.,]00", age)
-                  Assert.Matches("75 \+\s+years\s+30 %\s+60[.,]00", age)
+                  Assert.Matches("20 - 39 ans\s+20 %\s+40[.,]00", age)
+                  Assert.Matches("40 - 59 ans\s+50 %\s+100[.,]00", age)
+                  Assert.Matches("75 \+\s+ans\s+30 %\s+60[.,]00", age)
 
                   Choisir(f, Function(c) c.BtnProduits)
                   Dim stat = TextePDF(temp & "Statistiques.pdf")
