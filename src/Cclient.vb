@@ -220,11 +220,10 @@ Public Class Cclient
     End Property
     Public ReadOnly Property getAge As Integer
         Get
-            ' Days are divided by 365.25 to absorb leap years. The Integer return rounds rather
-            ' than truncates, so 10,800 days (about 29.57 years) gives 30. A client with no birth
-            ' date still gets a value, computed from the default Date, so check haveDateNaissance
-            ' first.
-            Return DateDiff("d", _DateNaissance, Now) / 365.25
+            ' Days are divided by 365.25 to absorb leap years. The age is the whole years lived,
+            ' so 10,800 days (about 29.57 years) gives 29. A client with no birth date still gets
+            ' a value, computed from the default Date, so check haveDateNaissance first.
+            Return Int(DateDiff("d", _DateNaissance, Now) / 365.25)
         End Get
     End Property
 

@@ -136,6 +136,12 @@ Partial Public Class FormP
         T_Adresse.Text = ""
         T_Code_Postal.Text = ""
         T_Ville.Text = ""
+        T_Reference.Text = ""
+        ' The guard keeps ComboDossier_SelectedIndexChanged from saving the cleared fields into the
+        ' card shown before.
+        changeEnCours = True
+        ComboDossier.Text = ""
+        changeEnCours = False
     End Sub
 
 
@@ -702,7 +708,7 @@ Partial Public Class FormP
 
         'Alerte message
         If GroupInfos.Visible Then
-            If AppConfig.edittransac Then
+            If AppConfig.edittransac And AppConfig.VersionNumber = 2 Then
                 If EditClient.notes.Count > 0 Then
 
                     P_edit_transactions.Visible = True

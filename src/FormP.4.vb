@@ -471,7 +471,7 @@ Partial Public Class FormP
             ' typed in the combo.
             If renamegroupe(ListBoxGroupes.Items(I).ToString) = newgroupe Then
                 ListBoxGroupes.Items.RemoveAt(I)
-                EditClient.tags = EditClient.tags.Replace(newgroupe, "")
+                EditClient.tags = Mid((" " & EditClient.tags & " ").Replace(" " & newgroupe & " ", " "), 2)
                 ' Removing a token leaves two spaces in a row; this collapses them back to one
                 ' separator.
                 EditClient.tags = EditClient.tags.Replace("  ", " ")
@@ -882,9 +882,9 @@ Partial Public Class FormP
 
     Private Sub GestFidelite_Click(sender As Object, e As EventArgs) Handles GestFidelite.Click
         Dim points As Integer = Val(InputBox("Nombre de points utilisés par le client :", LabelPoints.Text, "0"))
-        If points <= 0 Then Exit Sub
         ' Only the points the customer has can be used.
         If points > EditClient.total_fidelite Then points = EditClient.total_fidelite
+        If points <= 0 Then Exit Sub
         EditClient.delta_fidelite = EditClient.delta_fidelite - points
         EditClient.histo_fidelite = EditClient.histo_fidelite & Date.Now.ToShortDateString & " : -" & points & " pts" & AppConfig.sl
         EditClient.ismodif = True
@@ -926,6 +926,7 @@ Partial Public Class FormP
     End Sub
 
     Private Sub P_edit_transactions_Click(sender As Object, e As EventArgs) Handles P_edit_transactions.Click
+        If AppConfig.VersionNumber <> 2 Then Exit Sub
         transac.modeEdition = Not transac.modeEdition
         transac.chargeNotes()
         refreshElements()

@@ -189,6 +189,8 @@ Public Class SendMailForm
         Dim ch As Cclient
         Dim i As Integer
         NomClient = ""
+        PrenomClient = ""
+        CityClient = ""
         StringMails = ""
 
         Dim searhtext As String = TextSearch.Text.ToLower

@@ -354,7 +354,10 @@ Module WriteUserFolder
         Dim grph As Graphics = Graphics.FromImage(bmp)
         grph.DrawImage(ImgOrig, 0, 0, width, height)
         Try
-            bmp.Save(FileImg, myImageCodecInfo, myEncoderParameters)
+            ' Through a stream, so that MONO_IOMAP maps the path's backslashes.
+            Dim flux As New FileStream(FileImg, FileMode.Create)
+            bmp.Save(flux, myImageCodecInfo, myEncoderParameters)
+            flux.Close()
         Catch ex As Exception
         End Try
         Try

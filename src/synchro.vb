@@ -67,6 +67,7 @@ Public Class Synchro
                         ClientGlob.intouch = Cclientact.intouch
 
                         ClientGlob.histo_fidelite = Cclientact.histo_fidelite
+                        ClientGlob.delta_fidelite = Cclientact.delta_fidelite
                         ClientGlob.have_alerte = Cclientact.have_alerte
                         ClientGlob.date_alerte = Cclientact.date_alerte
                         ClientGlob.date_debut = Cclientact.date_debut

@@ -115,11 +115,13 @@ Public Class FenetrePrincipaleTests
                   f.GroupAdd.PerformClick()
                   Assert.Equal("Clients_vip ", f.EditClient.tags)
                   Assert.Contains("Clients_vip", f.ComboGroupes.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+                  f.ComboGroupes.Text = "Clients VIP 2024"
+                  f.GroupAdd.PerformClick()
                   f.ListBoxGroupes.SelectedIndex = 0
                   Assert.Equal("Clients_vip", f.ComboGroupes.Text)
                   f.Button1.PerformClick()
                   f.Button2.PerformClick()
-                  Assert.Equal("", f.EditClient.tags)
+                  Assert.Equal("Clients_vip_2024 ", f.EditClient.tags)
                   Assert.False(f.PanelGroupes.Visible)
                   Fermer(f)
               End Sub)
@@ -168,6 +170,25 @@ Public Class FenetrePrincipaleTests
                   Assert.Equal("Trois", f.EditClient.nom)
                   Declencher(f.LeftNavigue, "Click")
                   Assert.Equal("Un", f.EditClient.nom)
+                  Fermer(f)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnNouveauClientNeReprendRienDeLaFicheAffichee()
+        Dim paul = Client("Martin", "Paul", "paul@example.org")
+        paul.reference = "REF-17"
+        paul.dossier = "Sophie"
+        DossierAvecClients(paul)
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  f.choseclient(f.BaseClients.Item(0))
+                  Assert.Equal("Sophie", f.ComboDossier.SelectedItem)
+                  Saisir(f, "Roux", "Emma", "emma@example.org")
+                  Assert.Equal("", f.BaseClients.Item(1).reference)
+                  Assert.Equal("", f.BaseClients.Item(1).dossier)
+                  Assert.Equal("Martin", f.BaseClients.Item(0).nom)
+                  Assert.Equal("Sophie", f.BaseClients.Item(0).dossier)
                   Fermer(f)
               End Sub)
     End Sub

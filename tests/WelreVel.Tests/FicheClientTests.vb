@@ -67,6 +67,9 @@ Public Class FicheClientTests
                   Saisie = "50"
                   Declencher(f.GestFidelite, "Click")
                   Assert.Equal("0", f.Lb_Points.Text)
+                  ' Sans point restant, rien n'est utilisé ni noté.
+                  Declencher(f.GestFidelite, "Click")
+                  Assert.DoesNotContain("-0 pts", f.EditClient.histo_fidelite)
                   ' Un nouvel achat redonne des points.
                   Ajouter(f, "pain", "4")
                   Assert.Equal("2", f.Lb_Points.Text)
@@ -110,6 +113,15 @@ Public Class FicheClientTests
                   Dim f = Demarrer()
                   f.choseclient(f.BaseClients.Item(0))
                   Ajouter(f, "pain", "20")
+                  ' Au niveau LIGHT, l'édition n'est ni montrée ni possible.
+                  Attendre(600)
+                  Assert.False(f.P_edit_transactions.Visible)
+                  Declencher(f.P_edit_transactions, "Click")
+                  Assert.False(Lignes(f).Single().T_Valeur.Visible)
+                  ' Le niveau PRO, posé ici derrière la vérification de licence du démarrage.
+                  AppConfig.VersionNumber = 2
+                  Attendre(600)
+                  Assert.True(f.P_edit_transactions.Visible)
                   Declencher(f.P_edit_transactions, "Click")
                   Dim ligne = Lignes(f).Single()
                   Assert.True(ligne.T_Valeur.Visible)

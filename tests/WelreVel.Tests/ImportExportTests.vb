@@ -44,6 +44,22 @@ Public Class ImportExportTests
     End Sub
 
     <Fact>
+    Public Sub LImportSArreteALaLimiteDuNiveauLight()
+        Dim d = DossierAvecClients(Enumerable.Range(1, 30).Select(Function(i) Client("Client" & i, "A", i & "@example.org")).ToArray())
+        Dim csv = Path.Combine(d, "clients.csv")
+        File.WriteAllText(csv, "Name;Surname;Email" & vbLf & "Un;B;un@example.org" & vbLf & "Deux;B;deux@example.org" & vbLf)
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  ChoisirFichier(csv)
+                  f.ImporterUnCSVToolStripMenuItem.PerformClick()
+                  AutreDialogue = Nothing
+                  Assert.Equal(31, f.BaseClients.Count)
+                  Assert.Equal({translate.versionLightLimit}, Messages)
+                  Fermer(f)
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LesSauvegardesDeLaBaseSontVisibles()
         Dim d = DossierAvecClients(Client("Martin", "Paul", "paul@example.org"))
         SurUI(Sub()

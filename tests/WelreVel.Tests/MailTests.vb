@@ -99,12 +99,18 @@ Public Class MailTests
                       Attendre(5000)
                       Assert.All(Lignes(m), Sub(l) Assert.Equal(Color.SpringGreen, l.BackColor))
                       Assert.True(f.BaseClients.Item(1).havemail)
+                      ' Un nouveau filtre donne un autre premier client au mail de test.
+                      m.TextGroupe.Text = ""
+                      m.TextSearch.Text = "durand"
+                      m.BtnDefineList.PerformClick()
+                      m.BtnTest.PerformClick()
                       m.Close()
                       Fermer(f)
                   End Sub)
             Assert.Equal({"test@example.org Offre Bonjour Paul Martin de Lyon",
                           "paul@example.org Offre Bonjour Paul Martin de Lyon",
-                          "anne@example.org Offre Bonjour Anne Durand de Nantes"}, smtp.Recus())
+                          "anne@example.org Offre Bonjour Anne Durand de Nantes",
+                          "test@example.org Offre Bonjour Anne Durand de Nantes"}, smtp.Recus())
             ' Ce que les fenêtres de réglage ont enregistré est ce que relit le démarrage suivant.
             Dim config = File.ReadAllText(CRM(d) & "/AppConfig.xml")
             Assert.Contains("<p_smtpPort>" & smtp.Port & "</p_smtpPort>", config)

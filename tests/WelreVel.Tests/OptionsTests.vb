@@ -4,6 +4,11 @@ Public Class OptionsTests
     <Fact>
     Public Sub LesOptionsSontEnregistreesEtRelues()
         Dim d = DossierAvecClients(Client("Martin", "Paul", "paul@example.org"))
+        Dim image = Path.Combine(d, "logo.jpg")
+        Using b As New Bitmap(200, 160)
+            Graphics.FromImage(b).Clear(Color.Red)
+            b.Save(image, Imaging.ImageFormat.Jpeg)
+        End Using
         SurUI(Sub()
                   Dim f = Demarrer()
                   f.OptionsGenerales.PerformClick()
@@ -13,6 +18,9 @@ Public Class OptionsTests
                   o.T_fidelitee.Text = "5"
                   o.CheckPoints.Checked = False
                   o.ComboLangue.SelectedItem = "de-DE"
+                  ChoisirFichier(image)
+                  o.BtnLogo.PerformClick()
+                  AutreDialogue = Nothing
                   ' Sous le niveau PRO, la base partagée ne s'active pas.
                   o.CheckBaseDistante.Checked = True
                   Assert.False(o.CheckBaseDistante.Checked)
@@ -32,8 +40,14 @@ Public Class OptionsTests
                   Assert.False(AppConfig.base_distante)
                   Assert.Equal("de-DE", AppConfig.LangageApplication)
                   AppConfig.affichePointsFidelite = True
+                  f.choseclient(f.BaseClients.Item(0))
+                  Declencher(f.FicheClient, "Click")
                   Fermer(f)
               End Sub)
+        ' Le logo, réduit à 80 pixels de haut, est dans mylogo/ et sur la fiche client.
+        Assert.True(File.Exists(CRM(d) & "/mylogo/logo.jpg"))
+        Dim p = Process.Start(New ProcessStartInfo("pdfimages", "-list """ & CRM(d) & "/Temp/FicheClient.pdf""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Assert.Matches("image\s+100\s+80\s", p.StandardOutput.ReadToEnd())
     End Sub
 
     <Fact>
@@ -95,6 +109,8 @@ Public Class OptionsTests
                   f.transac.TransacCombo.Text = "Vin"
                   f.transac.transacvalue.Text = "12"
                   f.transac.BtnAdd.PerformClick()
+                  Saisie = "3"
+                  Declencher(f.GestFidelite, "Click")
                   Declencher(f.PaddNC, "Click")
                   f.T_Nom.Text = "Neuf"
                   f.T_Mail.Text = "neuf@example.org"
@@ -113,5 +129,6 @@ Public Class OptionsTests
         Assert.Equal({"Martin", "Autre", "Neuf"}, Enumerable.Range(0, fusion.Count).Select(Function(i) fusion.Item(i).nom))
         Assert.Equal("Nantes", fusion.Item(0).commune)
         Assert.Equal("Vin", fusion.Item(0).notes.Item(0).commentaire)
+        Assert.Equal(-3, fusion.Item(0).delta_fidelite)
     End Sub
 End Class

@@ -30,7 +30,7 @@ Public Class StatistiquesTests
     <Fact>
     Public Sub LesQuatreStatistiquesEtLaFicheClient()
         Dim d = DossierAvecClients(
-            ClientAvecAchats("Jeune", "Lea", Date.Today.AddYears(-25), New Date(2021, 3, 5), "Pain", "10", "Gateau", "30"),
+            ClientAvecAchats("Jeune", "Lea", Date.Today.AddYears(-20).AddMonths(4), New Date(2021, 3, 5), "Pain", "10", "Gateau", "30"),
             ClientAvecAchats("Ancien", "Marc", Date.Today.AddYears(-80), New Date(2019, 1, 2), "Pain", "60"),
             ClientAvecAchats("Moyen", "Sara", Date.Today.AddYears(-45).AddDays(-3), New Date(2020, 6, 1), "Vin", "100"))
         Dim temp = CRM(d) & "/Temp/"
@@ -38,7 +38,8 @@ Public Class StatistiquesTests
                   Dim f = Demarrer()
                   Choisir(f, Function(c) c.BtnTrancheAges)
                   Dim age = TextePDF(temp & "RepartAge.pdf")
-                  Assert.Matches("20 - 39 ans\s+20 %\s+40[.,]00", age)
+                  ' 19 ans et 8 mois : 19 ans.
+                  Assert.Matches("0 - 19 ans\s+20 %\s+40[.,]00", age)
                   Assert.Matches("40 - 59 ans\s+50 %\s+100[.,]00", age)
                   Assert.Matches("75 \+\s+ans\s+30 %\s+60[.,]00", age)
 
