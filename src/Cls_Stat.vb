@@ -23,57 +23,7 @@ Public Class Cls_Stat
     ''' earlier customer first on a tie.
     ''' </summary>
     Public Sub realiseStatististiquesPDF()
-        Dim libelles As New List(Of String)
-        Dim nombres As New Dictionary(Of String, Integer)
-        Dim totaux As New Dictionary(Of String, Single)
-        Dim meilleurs As New List(Of Cclient)
-        For i As Integer = 0 To fp_p.BaseClients.Count - 1
-            Dim c As Cclient = fp_p.BaseClients.Item(i)
-            If c.issupp = 0 Then
-                For j As Integer = 0 To c.notes.Count - 1
-                    Dim n As Cnote = c.notes.Item(j)
-                    If Not nombres.ContainsKey(n.commentaire) Then
-                        libelles.Add(n.commentaire)
-                        nombres(n.commentaire) = 0
-                        totaux(n.commentaire) = 0
-                    End If
-                    nombres(n.commentaire) += 1
-                    totaux(n.commentaire) += n.valuP
-                Next
-                If c.total_transac > 0 Then meilleurs.Add(c)
-            End If
-        Next
-
-        ecrirePDF("Statistiques.pdf", translate.MESS_stat,
-                  Sub(doc)
-                      Dim t As New PdfPTable(4)
-                      t.TotalWidth = 500
-                      t.LockedWidth = True
-                      t.SpacingBefore = 10
-                      t.AddCell(cellules.C_header2("Produits"))
-                      t.AddCell(cellules.C_header("Nombre"))
-                      t.AddCell(cellules.C_header("Total"))
-                      For Each l In libelles.OrderByDescending(Function(x) totaux(x))
-                          t.AddCell(cellules.cell_2(l))
-                          t.AddCell(cellules.C_Prix(CStr(nombres(l))))
-                          t.AddCell(cellules.C_Prix(cellules.toPrice(totaux(l)) & " " & AppConfig.var_devise))
-                      Next
-                      doc.Add(t)
-
-                      t = New PdfPTable(4)
-                      t.TotalWidth = 500
-                      t.LockedWidth = True
-                      t.SpacingBefore = 20
-                      t.AddCell(cellules.C_header2(translate.MESS_BestCustomer))
-                      t.AddCell(cellules.C_header("Transactions"))
-                      t.AddCell(cellules.C_header("Total"))
-                      For Each c In meilleurs.OrderByDescending(Function(x) x.total_transac)
-                          t.AddCell(cellules.cell_2(c.nom & " " & c.prenom))
-                          t.AddCell(cellules.C_Prix(CStr(c.notes.Count)))
-                          t.AddCell(cellules.C_Prix(cellules.toPrice(c.total_transac) & " " & AppConfig.var_devise))
-                      Next
-                      doc.Add(t)
-                  End Sub)
+        ecrirePDF("Statistiques.pdf", translate.MESS_stat)
     End Sub
 
     ''' <summary>
@@ -91,25 +41,14 @@ Public Class Cls_Stat
     ''' </summary>
     Public Sub listeClientsDate()
         fp_p.BaseClients.FindAllTime()
-        Dim ListC As Cclients = fp_p.BaseClients.SortByTime()
-        ecrirePDF("ListeClients.pdf", "",
-                  Sub(doc)
-                      Dim t As New PdfPTable(6)
-                      t.TotalWidth = 500
-                      t.LockedWidth = True
-                      t.SpacingBefore = 10
-                      t.AddCell(cellules.C_header2("Premier contact"))
-                      t.AddCell(cellules.C_header4("Client"))
-                      For i As Integer = 0 To ListC.Count - 1
-                          Dim c As Cclient = ListC.Item(i)
-                          t.AddCell(cellules.cell_2(c.date_debut.ToShortDateString))
-                          t.AddCell(cellules.cell_4(c.nom & " " & c.prenom & Constantes.sl & c.fullForList))
-                      Next
-                      doc.Add(t)
-                  End Sub)
+        ecrirePDF("ListeClients.pdf", "")
     End Sub
 
-    Private Sub ecrirePDF(nom As String, titre As String, contenu As Action(Of Document))
+    ''' <summary>
+    ''' Writes the document: its tables come from C_statistiques for Statistiques.pdf, else from
+    ''' C_listeDate.
+    ''' </summary>
+    Private Sub ecrirePDF(nom As String, titre As String)
         Dim fs As FileStream
         Try
             fs = New FileStream(UserFolder & "\Temp\" & nom, FileMode.Create, FileAccess.Write, FileShare.None)
@@ -124,11 +63,101 @@ Public Class Cls_Stat
                     doc.SetMargins(20, 20, 36, 36)
                     GestionLogo.addLogo(doc)
                     doc.Add(New Paragraph(New Phrase(titre)))
-                    contenu(doc)
+                    If nom = "Statistiques.pdf" Then
+                        C_statistiques(doc)
+                    Else
+                        C_listeDate(doc)
+                    End If
                     doc.NewPage()
                     doc.Close()
                 End Using
             End Using
         End Using
+    End Sub
+
+    Private Function nouvelleTable(ByVal colonnes As Integer, ByVal espace As Integer) As PdfPTable
+        Dim t As New PdfPTable(colonnes)
+        t.TotalWidth = 500
+        t.LockedWidth = True
+        t.SpacingBefore = espace
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' Each row takes the greatest total left, as the home page's ranking does: one scan a row, the
+    ''' earlier entry first on a tie.
+    ''' </summary>
+    Private Sub C_statistiques(ByVal doc As Document)
+        Dim libelles As New ArrayList
+        Dim nombres As New ArrayList
+        Dim totaux As New ArrayList
+        Dim meilleurs As New ArrayList
+        Dim i, j, m As Integer
+        For i = 0 To fp_p.BaseClients.Count - 1
+            Dim c As Cclient = fp_p.BaseClients.Item(i)
+            If c.issupp = 0 Then
+                For j = 0 To c.notes.Count - 1
+                    Dim n As Cnote = c.notes.Item(j)
+                    m = libelles.IndexOf(n.commentaire)
+                    If m = -1 Then
+                        libelles.Add(n.commentaire)
+                        nombres.Add(0)
+                        totaux.Add(0.0!)
+                        m = libelles.Count - 1
+                    End If
+                    nombres(m) += 1
+                    totaux(m) += n.valuP
+                Next
+                If c.total_transac > 0 Then meilleurs.Add(c)
+            End If
+        Next
+
+        Dim t As PdfPTable = nouvelleTable(4, 10)
+        t.AddCell(cellules.C_header2("Produits"))
+        t.AddCell(cellules.C_header("Nombre"))
+        t.AddCell(cellules.C_header("Total"))
+        While libelles.Count > 0
+            m = 0
+            For j = 1 To libelles.Count - 1
+                If totaux(j) > totaux(m) Then m = j
+            Next
+            t.AddCell(cellules.cell_2(libelles(m)))
+            t.AddCell(cellules.C_Prix(CStr(nombres(m))))
+            t.AddCell(cellules.C_Prix(cellules.toPrice(totaux(m)) & " " & AppConfig.var_devise))
+            libelles.RemoveAt(m)
+            nombres.RemoveAt(m)
+            totaux.RemoveAt(m)
+        End While
+        doc.Add(t)
+
+        t = nouvelleTable(4, 20)
+        t.AddCell(cellules.C_header2(translate.MESS_BestCustomer))
+        t.AddCell(cellules.C_header("Transactions"))
+        t.AddCell(cellules.C_header("Total"))
+        While meilleurs.Count > 0
+            m = 0
+            For j = 1 To meilleurs.Count - 1
+                If meilleurs(j).total_transac > meilleurs(m).total_transac Then m = j
+            Next
+            Dim c As Cclient = meilleurs(m)
+            t.AddCell(cellules.cell_2(c.nom & " " & c.prenom))
+            t.AddCell(cellules.C_Prix(CStr(c.notes.Count)))
+            t.AddCell(cellules.C_Prix(cellules.toPrice(c.total_transac) & " " & AppConfig.var_devise))
+            meilleurs.RemoveAt(m)
+        End While
+        doc.Add(t)
+    End Sub
+
+    Private Sub C_listeDate(ByVal doc As Document)
+        Dim ListC As Cclients = fp_p.BaseClients.SortByTime()
+        Dim t As PdfPTable = nouvelleTable(6, 10)
+        t.AddCell(cellules.C_header2("Premier contact"))
+        t.AddCell(cellules.C_header4("Client"))
+        For i As Integer = 0 To ListC.Count - 1
+            Dim c As Cclient = ListC.Item(i)
+            t.AddCell(cellules.cell_2(c.date_debut.ToShortDateString))
+            t.AddCell(cellules.cell_4(c.nom & " " & c.prenom & Constantes.sl & c.fullForList))
+        Next
+        doc.Add(t)
     End Sub
 End Class

@@ -838,11 +838,11 @@ Partial Public Class FormP
 
     Private Sub Lb_DateNaissance_CheckedChanged(sender As Object, e As EventArgs) Handles Lb_DateNaissance.CheckedChanged
         T_DateNaissance.Visible = Lb_DateNaissance.Checked
-        If Not changeEnCours Then saveToElement()
+        If changeEnCours = False Then saveToElement()
     End Sub
 
     Private Sub T_DateNaissance_ValueChanged(sender As Object, e As EventArgs) Handles T_DateNaissance.ValueChanged
-        If Not changeEnCours Then saveToElement()
+        If changeEnCours = False Then saveToElement()
     End Sub
 
     ' --- client précédent / suivant, en sautant les clients supprimés

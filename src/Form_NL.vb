@@ -9,8 +9,8 @@ Imports System.IO
 ''' </summary>
 Public Class Form_NL
     Private FormO As FormP
-    Friend Themes As C_THEMES
-    Friend Theme As C_THEME
+    Private Themes As C_THEMES
+    Private Theme As C_THEME
     Private zone As String = ""
 
     Public Sub New(ByVal fo As FormP)
@@ -58,7 +58,8 @@ Public Class Form_NL
         Dessine(e.Graphics, str_sub_title, f_SubTitle, Theme.sub_title)
         Dessine(e.Graphics, str_sub_title2, f_SubTitle2, Theme.sub_title2)
         Dessine(e.Graphics, str_sub_title3, f_SubTitle3, Theme.sub_title3)
-        For Each c In {"col_1", "col_2", "col_3", "col_4", "col_5", "col_6"}
+        For i As Integer = 1 To 6
+            Dim c As String = "col_" & i
             Dim r As Rectangle = Theme.getRectangleByTitle(c)
             Dim parties() As String = partiesCol(texteZone(c))
             Dim tete As Integer = f_Content_t.NLSize + 6
@@ -74,16 +75,26 @@ Public Class Form_NL
 
     Private Function texteZone(z As String) As String
         Select Case z
-            Case "title" : Return str_title
-            Case "sub_title" : Return str_sub_title
-            Case "sub_title2" : Return str_sub_title2
-            Case "sub_title3" : Return str_sub_title3
-            Case "col_1" : Return col_1
-            Case "col_2" : Return col_2
-            Case "col_3" : Return col_3
-            Case "col_4" : Return col_4
-            Case "col_5" : Return col_5
-            Case "col_6" : Return col_6
+            Case "title"
+                Return str_title
+            Case "sub_title"
+                Return str_sub_title
+            Case "sub_title2"
+                Return str_sub_title2
+            Case "sub_title3"
+                Return str_sub_title3
+            Case "col_1"
+                Return col_1
+            Case "col_2"
+                Return col_2
+            Case "col_3"
+                Return col_3
+            Case "col_4"
+                Return col_4
+            Case "col_5"
+                Return col_5
+            Case "col_6"
+                Return col_6
         End Select
         Return ""
     End Function
@@ -95,10 +106,14 @@ Public Class Form_NL
 
     Private Function fontZone(z As String) As C_FONT_NL
         Select Case z
-            Case "title" : Return f_Title
-            Case "sub_title" : Return f_SubTitle
-            Case "sub_title2" : Return f_SubTitle2
-            Case "sub_title3" : Return f_SubTitle3
+            Case "title"
+                Return f_Title
+            Case "sub_title"
+                Return f_SubTitle
+            Case "sub_title2"
+                Return f_SubTitle2
+            Case "sub_title3"
+                Return f_SubTitle3
         End Select
         Return f_Content
     End Function
@@ -123,23 +138,35 @@ Public Class Form_NL
         Dim t As String = TextZone.Text
         If zone.StartsWith("col_") Then
             ' The first line is the heading, the last the link, the lines between the text.
-            Dim lignes As New List(Of String)(t.Replace(vbCr, "").Split(vbLf))
-            While lignes.Count < 3
-                lignes.Add("")
-            End While
-            t = lignes(0) & slspe & String.Join(sl, lignes.GetRange(1, lignes.Count - 2)) & slspe & lignes(lignes.Count - 1)
+            Dim lignes() As String = t.Replace(vbCr, "").Split(vbLf)
+            If UBound(lignes) < 2 Then ReDim Preserve lignes(2)
+            Dim texte As String = lignes(1)
+            For i As Integer = 2 To UBound(lignes) - 1
+                texte = texte & sl & lignes(i)
+            Next
+            t = lignes(0) & slspe & texte & slspe & lignes(UBound(lignes))
         End If
         Select Case zone
-            Case "title" : str_title = t
-            Case "sub_title" : str_sub_title = t
-            Case "sub_title2" : str_sub_title2 = t
-            Case "sub_title3" : str_sub_title3 = t
-            Case "col_1" : col_1 = t
-            Case "col_2" : col_2 = t
-            Case "col_3" : col_3 = t
-            Case "col_4" : col_4 = t
-            Case "col_5" : col_5 = t
-            Case "col_6" : col_6 = t
+            Case "title"
+                str_title = t
+            Case "sub_title"
+                str_sub_title = t
+            Case "sub_title2"
+                str_sub_title2 = t
+            Case "sub_title3"
+                str_sub_title3 = t
+            Case "col_1"
+                col_1 = t
+            Case "col_2"
+                col_2 = t
+            Case "col_3"
+                col_3 = t
+            Case "col_4"
+                col_4 = t
+            Case "col_5"
+                col_5 = t
+            Case "col_6"
+                col_6 = t
         End Select
         SauvegardeParamNL()
         PictureNL.Invalidate()
@@ -174,21 +201,20 @@ Public Class Form_NL
     ''' The newsletter as HTML: the theme's image, copied into ExportHtmlImg and referenced through
     ''' dossH, behind the texts styled with their fonts, then the link and the legal footer.
     ''' </summary>
-    Friend Function NewsletterHTML() As String
+    Private Function NewsletterHTML() As String
         CopieFileExecute(UserFolder & "\nl_themes\" & t_Theme & ".jpg", UserFolder & "\ExportHtmlImg\" & t_Theme & ".jpg")
         Dim h As String = "<table width='600' cellpadding='10' style=""background-image:url('" & AppConfig.dossH & t_Theme & ".jpg')"">"
         h &= "<tr><td colspan='2' style='" & f_Title.toCss & "'>" & str_title & "</td></tr>"
         h &= "<tr><td colspan='2' style='" & f_SubTitle.toCss & "'>" & str_sub_title & "</td></tr>"
         h &= "<tr><td colspan='2' style='" & f_SubTitle2.toCss & "'>" & str_sub_title2 & "</td></tr>"
         h &= "<tr><td colspan='2' style='" & f_SubTitle3.toCss & "'>" & str_sub_title3 & "</td></tr>"
-        Dim cols() As String = {col_1, col_2, col_3, col_4, col_5, col_6}
-        For i As Integer = 0 To 5
-            If i Mod 2 = 0 Then h &= "<tr>"
-            Dim parties() As String = partiesCol(cols(i))
+        For i As Integer = 1 To 6
+            If i Mod 2 = 1 Then h &= "<tr>"
+            Dim parties() As String = partiesCol(texteZone("col_" & i))
             h &= "<td valign='top'><div style='" & f_Content_t.toCss & "'>" & parties(0) & "</div>"
             h &= "<div style='" & f_Content.toCss & "'>" & parties(1).Replace(sl, "<br />") & "</div>"
             h &= "<a href='" & parties(2) & "'>" & parties(2) & "</a></td>"
-            If i Mod 2 = 1 Then h &= "</tr>"
+            If i Mod 2 = 0 Then h &= "</tr>"
         Next
         h &= "</table><br /><a href='" & TextLinkNL & "'>" & TextLinkNL & "</a><br /><br />"
         h &= "<div style='font-size:10px'>" & translate.MESS_basdenewsletter & "</div>"

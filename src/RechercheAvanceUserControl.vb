@@ -15,10 +15,16 @@ Public Class RechercheAvanceUserControl
 
     Private Sub RechercheAvanceUserControl_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Dim largeur As Integer = Me.Width - 20
-        For Each c As Control In {TextSearch, TextTransaction, ListBoxGroupes, TextSumTransac, PanelResult}
-            c.Left = 10
-            c.Width = largeur
-        Next
+        TextSearch.Left = 10
+        TextSearch.Width = largeur
+        TextTransaction.Left = 10
+        TextTransaction.Width = largeur
+        ListBoxGroupes.Left = 10
+        ListBoxGroupes.Width = largeur
+        TextSumTransac.Left = 10
+        TextSumTransac.Width = largeur
+        PanelResult.Left = 10
+        PanelResult.Width = largeur
         BtnRechercher.Left = Me.Width - BtnRechercher.Width - 10
         LabelResultat.Width = BtnRechercher.Left - LabelResultat.Left - 5
         PanelResult.Height = Math.Max(0, Me.Height - PanelResult.Top - 10)

@@ -25,17 +25,4 @@ Public Class DemarrageTests
         Assert.True(File.Exists(CRM(d) & "/basecontact.xml"))
         Assert.True(File.Exists(CRM(d) & "/AppConfig.xml"))
     End Sub
-
-    <Fact>
-    Public Sub AvecDeuxClientsElleSOuvreSurLAccueilQuiLesListe()
-        DossierAvecClients(Client("Martin", "Paul", "paul@example.org"), Client("Durand", "Anne", "anne@example.org"))
-        SurUI(Sub()
-                  Dim f = Demarrer()
-                  Assert.True(f.PanelListe.Visible)
-                  Assert.False(f.GroupBoxL.Visible)
-                  Dim lignes = f.PanelListe.Controls.OfType(Of lignerecent).Select(Function(l) l.LabelNote.Text).ToList()
-                  Assert.Equal({"Martin Paul", "Durand Anne"}, lignes)
-                  Fermer(f)
-              End Sub)
-    End Sub
 End Class

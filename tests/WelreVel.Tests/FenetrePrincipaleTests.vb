@@ -231,7 +231,7 @@ Public Class FenetrePrincipaleTests
                   f.ContextMenuA.Close()
                   ' Sans navigateur, l'aide montre son adresse.
                   f.AideWelreVelTool.PerformClick()
-                  Attendre(300)
+                  Assert.Contains("http://www.vendor.example/help_welrevel_crm", Messages.Last())
                   Fermer(f)
               End Sub)
     End Sub

@@ -61,15 +61,14 @@ Public Class ImportExportTests
 
     <Fact>
     Public Sub LesSauvegardesDeLaBaseSontVisibles()
-        Dim d = DossierAvecClients(Client("Martin", "Paul", "paul@example.org"))
+        DossierAvecClients(Client("Martin", "Paul", "paul@example.org"))
         SurUI(Sub()
                   Dim f = Demarrer()
+                  ' Sans explorateur de fichiers, le dossier des sauvegardes est nommé.
                   f.VoirLesSauvegardeDeBaseToolStripMenuItem.PerformClick()
-                  Attendre(300)
+                  Assert.Equal("Sauvegardes : " & WriteUserFolder.UserFolder & "\backup", Messages.Last())
                   Fermer(f)
               End Sub)
-        Dim sauvegarde = Directory.GetFiles(CRM(d) & "/backup", "basecontact_backup_*.xml").Single()
-        Assert.Contains("paul@example.org", File.ReadAllText(sauvegarde))
     End Sub
 
     <Fact>

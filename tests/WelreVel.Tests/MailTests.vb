@@ -143,10 +143,11 @@ Public Class MailTests
         DossierAvecClients(Clients())
         SurUI(Sub()
                   Dim f = Demarrer()
+                  ' Le niveau PRO, posé ici derrière la vérification de licence du démarrage.
+                  AppConfig.VersionNumber = 2
                   Dim m = Ouvrir(f)
                   m.TextMail.Text = "Bonjour"
-                  ' Au niveau LIGHT le bouton est caché : son clic est simulé.
-                  Declencher(m.BtnEditionAvance, "Click")
+                  m.BtnEditionAvance.PerformClick()
                   Dim ed = Application.OpenForms.OfType(Of EditionAvanceMail).Single()
                   Assert.Equal("Bonjour", ed.TextMessage.Text)
                   ed.BtnImage.PerformClick()
