@@ -659,22 +659,7 @@ Partial Public Class FormP
         ChargeTuiles()
     End Sub
     Private Sub PaddNC_Click(sender As Object, e As EventArgs) Handles PaddNC.Click
-        ' Each test uses "greater than". With NumberContact at exactly 30, 99 or 350, one more add
-        ' is still allowed at that level.
-        If AppConfig.NumberContact > 30 And AppConfig.VersionNumber = 0 Then
-            MsgBox(versionLightLimit)
-            Exit Sub
-        End If
-
-        If AppConfig.NumberContact > 99 And AppConfig.VersionNumber = 5 Then
-            MsgBox(versionLittleLimit)
-            Exit Sub
-        End If
-
-        If AppConfig.NumberContact > 350 And AppConfig.VersionNumber = 1 Then
-            MsgBox(versionStartLimit)
-            Exit Sub
-        End If
+        If limiteAtteinte(AppConfig.NumberContact) Then Exit Sub
 
         modenouveauclient()
         PanelResult.Visible = False
@@ -682,6 +667,30 @@ Partial Public Class FormP
 
 
     End Sub
+    ''' <summary>
+    ''' True, after the level's message, when a base of this many customers takes no more: used by
+    ''' PaddNC and the CSV import.
+    ''' </summary>
+    Friend Function limiteAtteinte(ByVal nombre As Integer) As Boolean
+        ' Each test uses "greater than". With NumberContact at exactly 30, 99 or 350, one more add
+        ' is still allowed at that level.
+        If nombre > 30 And AppConfig.VersionNumber = 0 Then
+            MsgBox(versionLightLimit)
+            Return True
+        End If
+
+        If nombre > 99 And AppConfig.VersionNumber = 5 Then
+            MsgBox(versionLittleLimit)
+            Return True
+        End If
+
+        If nombre > 350 And AppConfig.VersionNumber = 1 Then
+            MsgBox(versionStartLimit)
+            Return True
+        End If
+        Return False
+    End Function
+
     Private Sub BtnAddValid_Click(sender As Object, e As EventArgs) Handles BtnAddValid.Click
         Dim i As Integer
         Dim EditC As Cclient

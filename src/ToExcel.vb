@@ -29,26 +29,12 @@ Module ToExcel
     End Sub
 
     ''' <summary>
-    ''' The message of the level's limit when a base of this many customers takes no more, as in
-    ''' PaddNC; "" when it does.
-    ''' </summary>
-    Private Function limiteVersion(ByVal nombre As Integer) As String
-        If nombre > 30 And VersionNumber = 0 Then Return versionLightLimit
-        If nombre > 99 And VersionNumber = 5 Then Return versionLittleLimit
-        If nombre > 350 And VersionNumber = 1 Then Return versionStartLimit
-        Return ""
-    End Function
-
-    ''' <summary>
     ''' Reads a file of the export's own format (its header line, then one customer per line) and
     ''' adds the customers as recupConnect adds those of the web site: the ones already in the base
-    ''' and the mails without @ are skipped. No customer is added beyond the level's limit.
+    ''' and the mails without @ are skipped. No customer is added beyond the level's limit, PaddNC's.
     ''' </summary>
     Public Sub ImportCSV()
-        If limiteVersion(NumberContact) <> "" Then
-            MsgBox(limiteVersion(NumberContact))
-            Exit Sub
-        End If
+        If FoP.limiteAtteinte(NumberContact) Then Exit Sub
 
         Dim fic As New OpenFileDialog
         fic.Filter = "CSV (*.csv)|*.csv"
@@ -68,10 +54,7 @@ Module ToExcel
                 c.tel = champs(3) : c.port = champs(4) : c.batiment = champs(5)
                 c.adresse = champs(6) : c.codepostal = champs(7) : c.commune = champs(8)
                 If Not FoP.BaseClients.isAlwaysHere(c.mail, c.nom, c.prenom) And (c.mail.Trim = "" Or c.mail.IndexOf("@") <> -1) Then
-                    If limiteVersion(FoP.BaseClients.Count) <> "" Then
-                        MsgBox(limiteVersion(FoP.BaseClients.Count))
-                        Exit For
-                    End If
+                    If FoP.limiteAtteinte(FoP.BaseClients.Count) Then Exit For
                     c.isnew = True
                     FoP.BaseClients.Add(c)
                 End If
