@@ -144,14 +144,14 @@ Public Class addTheme
 
     Private Sub BtnChoisir1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnChoisir1.Click
         Me.conf = AquireConfig()
-        Me.path_1.Text = Nomfichier(Me.conf)
+        Me.path_1.Text = If(Me.conf = "none", Me.conf, Nomfichier(Me.conf))
 
     End Sub
 
 
     Private Sub BtnChoisir2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnChoisir2.Click
         Me.graph = AquireGraphique()
-        Me.path_2.Text = Nomfichier(Me.graph)
+        Me.path_2.Text = If(Me.graph = "none", Me.graph, Nomfichier(Me.graph))
 
     End Sub
 #Region "lien web"

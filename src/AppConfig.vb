@@ -73,7 +73,7 @@ Module AppConfig
             xmlDoc.Load(fich)
         Catch ex As Exception
             commentaire_carte_1 = "Votre adresse" & vbCrLf & " ou votre Telephonne"
-            commentaire_carte_1 = "Votre site ou autre"
+            commentaire_carte_2 = "Votre site ou autre"
             commentaire_carte_2 = "www.example.com"
             carte_image = "cartefleche2.jpg"
             Exit Function
@@ -115,6 +115,12 @@ Module AppConfig
                 End If
                 If (node_t.LocalName = "p_smtpPassword") Then
                     p_smtpPassword = node_t.InnerText
+                End If
+                If (node_t.LocalName = "p_smtpuser2") Then
+                    p_smtpuser2 = node_t.InnerText
+                End If
+                If (node_t.LocalName = "p_smtpPassword2") Then
+                    p_smtpPassword2 = node_t.InnerText
                 End If
                 If (node_t.LocalName = "p_mail_from") Then
                     p_mail_from = node_t.InnerText
@@ -458,7 +464,9 @@ Module AppConfig
     End Function
 
     Public Function TrouveAdresse(ByVal ligneActual As String) As String
-        ligneActual = ligneActual.ToLower
+        ' The prefixes are compared in lower case, and the address keeps the case of the text, so
+        ' that MessageH finds it again.
+        Dim minuscules As String = ligneActual.ToLower & " "
         ' The added space ends an address at the very end of the text, since the loop stops before
         ' the last character.
         ligneActual = ligneActual & " "
@@ -479,18 +487,18 @@ Module AppConfig
                     Exit Do
                 End If
             End If
-            If (Mid(ligneActual, i, 5) = "http:" And estadresse = 0) Then
+            If (Mid(minuscules, i, 5) = "http:" And estadresse = 0) Then
                 estadresse = 1
-                http = "http:"
+                http = Mid(ligneActual, i, 5)
                 ' Skips past the prefix. With the increment below, the next pass reads the
                 ' character right after "http:".
                 i = i + 4
             End If
 
 
-            If (Mid(ligneActual, i, 4) = "www." And estadresse = 0) Then
+            If (Mid(minuscules, i, 4) = "www." And estadresse = 0) Then
                 estadresse = 1
-                http = "www."
+                http = Mid(ligneActual, i, 4)
                 i = i + 3
             End If
 

@@ -448,9 +448,9 @@ Public Class Cclient
     Public Function toCvs() As String
 
 
-        ' Columns must stay in the order of toHeader. Fields are joined as they are, so a ";"
-        ' inside any of them adds a column. A Nothing field is written as empty.
-        Return _nom + ";" + _prenom + ";" + _mail + ";" + _tel + ";" + _port + ";" + _batiment + ";" + _adresse + ";" + _codepostal + ";" + _commune
+        ' Columns must stay in the order of toHeader. A ";" inside a field is written as ",", so
+        ' that it adds no column. A Nothing field is written as empty.
+        Return Replace(_nom, ";", ",") + ";" + Replace(_prenom, ";", ",") + ";" + Replace(_mail, ";", ",") + ";" + Replace(_tel, ";", ",") + ";" + Replace(_port, ";", ",") + ";" + Replace(_batiment, ";", ",") + ";" + Replace(_adresse, ";", ",") + ";" + Replace(_codepostal, ";", ",") + ";" + Replace(_commune, ";", ",")
 
     End Function
 
@@ -469,7 +469,7 @@ Public Class Cclient
 
             If j.Length = 1 Then j = "0" + j
 
-            Return _date_debut.Year.ToString + m + j + "_" + _ID
+            Return a.ToString + m + j + "_" + _ID
 
         End Get
     End Property

@@ -67,7 +67,7 @@ Public Class Cls_FicheClients                                             ' ----
         ' configuration de la page -------------------------
         '  -----------------------------------
         Using fs
-            Using doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+            Using doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 20, 20, 36, 36)
 
                 Using wp As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, fs)
                     Me.wp = wp
@@ -170,7 +170,7 @@ Public Class Cls_FicheClients                                             ' ----
         c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = 2
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_TOP
-        c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
+        c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_CENTER
         c.MinimumHeight = 18
         c.BorderColor = New iTextSharp.text.BaseColor(Color.Black)
         c.Border = 30
@@ -184,7 +184,7 @@ Public Class Cls_FicheClients                                             ' ----
         c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = 5
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_TOP
-        c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
+        c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_CENTER
         c.MinimumHeight = 22
         c.BorderColor = New iTextSharp.text.BaseColor(Color.Black)
         c.Border = 30
@@ -193,7 +193,7 @@ Public Class Cls_FicheClients                                             ' ----
     Public Function C_Detail(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetail))
         c.Border = 1 'iTextSharp.text.Rectangle.TOP_BORDER
-        c.VerticalAlignment = iTextSharp.text.Element.ALIGN_CENTER
+        c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
         c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_RIGHT
         c.MinimumHeight = 18
 
@@ -441,7 +441,7 @@ Public Class Cls_FicheClients                                             ' ----
         c.Border = 1 'iTextSharp.text.Rectangle.TOP_BORDER
         c.Colspan = 3
 
-        c.VerticalAlignment = iTextSharp.text.Element.ALIGN_CENTER
+        c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
         c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_RIGHT
         ' Replaces the earlier 1: bottom (2) + right (8) = 10, so only those two sides show.
         c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER + iTextSharp.text.Rectangle.RIGHT_BORDER

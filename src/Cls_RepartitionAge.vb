@@ -55,14 +55,14 @@ Public Class Cls_RepartitionAge
 
 
         Using fs
-            Dim doc As iTextSharp.text.Document = New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+            Dim doc As iTextSharp.text.Document = New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 20, 20, 36, 36)
             Using doc
                 Dim wpw As PdfWriter = PdfWriter.GetInstance(doc, fs)
                 Using wpw
                     wp = wpw
                     doc.Open()
-                    ' Margins set after Open apply from the next page onward, not to the first
-                    ' one.
+                    ' Margins set after Open apply from the next page onward. The first page has
+                    ' the same ones from the constructor.
                     doc.SetMargins(20, 20, 36, 36)
                     GestionLogo.addLogo(doc)
 
@@ -144,7 +144,7 @@ Public Class Cls_RepartitionAge
         cell.Border = 2
         cell.Colspan = 2
         cell.VerticalAlignment = PdfPCell.ALIGN_TOP
-        cell.HorizontalAlignment = PdfPCell.ALIGN_MIDDLE
+        cell.HorizontalAlignment = PdfPCell.ALIGN_CENTER
         cell.MinimumHeight = 18
         cell.BorderColor = New BaseColor(System.Drawing.Color.Black)
         cell.Border = 30
@@ -153,7 +153,7 @@ Public Class Cls_RepartitionAge
     Public Function C_Detail(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
         cell.Border = 1
-        cell.VerticalAlignment = PdfPCell.ALIGN_CENTER
+        cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
         cell.MinimumHeight = 18
         cell.BackgroundColor = New BaseColor(System.Drawing.Color.WhiteSmoke)
@@ -304,7 +304,7 @@ Public Class Cls_RepartitionAge
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
         cell.Border = 1
         cell.Colspan = 2
-        cell.VerticalAlignment = PdfPCell.ALIGN_CENTER
+        cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
         cell.Border = PdfPCell.RIGHT_BORDER + PdfPCell.BOTTOM_BORDER
 

@@ -57,7 +57,7 @@ Public Class Cls_Stat
             Return
         End Try
         Using fs
-            Using doc As New Document(PageSize.A4)
+            Using doc As New Document(PageSize.A4, 20, 20, 36, 36)
                 Using wp As PdfWriter = PdfWriter.GetInstance(doc, fs)
                     doc.Open()
                     doc.SetMargins(20, 20, 36, 36)

@@ -480,6 +480,9 @@ Partial Public Class FormP
 
                         Exit Sub
                     End If
+                Else
+                    ' A shared path that is not an .xml file: the local file is read.
+                    BaseClients = ModuleOuvrir.OuvrirClients(WriteUserFolder.UserFolder & "\basecontact.xml")
                 End If
 
             Else

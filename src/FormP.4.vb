@@ -627,9 +627,9 @@ Partial Public Class FormP
                 For J = 0 To uncContact.notes.Count - 1
                     TextNote = uncContact.notes.Item(J)
                     Dim unetransaction As String = TextNote.commentaire
-                    If unetransaction <> "" And unetransaction <> " " And mem_transaction.IndexOf(unetransaction + " ") = -1 Then
+                    If unetransaction <> "" And unetransaction <> " " And (vbLf + mem_transaction).IndexOf(vbLf + unetransaction + vbLf) = -1 Then
                         transac.TransacCombo.Items.Add(unetransaction)
-                        mem_transaction = mem_transaction + unetransaction.Trim + " "
+                        mem_transaction = mem_transaction + unetransaction.Trim + vbLf
                     End If
                 Next
 
@@ -649,9 +649,9 @@ Partial Public Class FormP
             For I = 0 To BaseClients.Count - 1
                 uncContact = BaseClients.Item(I)
                 Dim unedossier As String = uncContact.dossier
-                If unedossier <> "" And unedossier <> " " And mem_dossiers.IndexOf(unedossier + " ") = -1 Then
+                If unedossier <> "" And unedossier <> " " And (vbLf + mem_dossiers).IndexOf(vbLf + unedossier + vbLf) = -1 Then
                     ComboDossier.Items.Add(unedossier)
-                    mem_dossiers = mem_dossiers + unedossier.Trim + " "
+                    mem_dossiers = mem_dossiers + unedossier.Trim + vbLf
                 End If
             Next
         Catch ex As Exception
@@ -660,9 +660,9 @@ Partial Public Class FormP
     End Sub
 
     Private Sub addNewDossier(ByVal newDossier As String)
-        If newDossier <> "" And newDossier <> " " And mem_dossiers.IndexOf(newDossier + " ") = -1 Then
+        If newDossier <> "" And newDossier <> " " And (vbLf + mem_dossiers).IndexOf(vbLf + newDossier + vbLf) = -1 Then
             ComboDossier.Items.Add(newDossier)
-            mem_dossiers = mem_dossiers + newDossier.Trim + " "
+            mem_dossiers = mem_dossiers + newDossier.Trim + vbLf
         End If
     End Sub
 

@@ -6,8 +6,8 @@ Module ModuleEnregistrement
 
     ''' <summary>
     ''' Writes every client in clients, with its notes, as Client elements under a d root and
-    ''' overwrites pth. A client whose ID text is already contained in the written ID list is left
-    ''' out, so the first one wins.
+    ''' overwrites pth. A client whose ID is already in the written ID list is left out, so the
+    ''' first one wins.
     ''' </summary>
     Public Sub SauvegardeClients(ByVal clients As Cclients, ByVal pth As String)
         Dim iduser As String = ""
@@ -133,9 +133,9 @@ Module ModuleEnregistrement
 
                 note = client1.notes.Item(n)
                 Dim xmlnode5 As XmlElement = xmlDoc.CreateElement("note")
-                ' A note is written only when its ID text is not found anywhere in listnote, which
-                ' holds the IDs written so far for this client, separated by semicolons.
-                If (listnote.IndexOf(note.ID) = -1) Then
+                ' A note is written only when its ID is not in listnote, which holds the IDs written
+                ' so far for this client, each followed by a semicolon.
+                If ((";" & listnote).IndexOf(";" & note.ID & ";") = -1) Then
 
                     listnote = listnote & note.ID & ";"
                     xmlNodeN = xmlDoc.CreateElement("ID")
@@ -176,7 +176,7 @@ Module ModuleEnregistrement
 
             ' The record is built in full before this check, so a skipped duplicate leaves no
             ' trace in the file.
-            If (iduser.IndexOf(client1.ID) = -1) Then
+            If ((";" & iduser).IndexOf(";" & client1.ID & ";") = -1) Then
                 iduser = iduser & client1.ID & ";"
                 xmlDoc.DocumentElement.AppendChild(xmlnode2)
             End If

@@ -70,9 +70,8 @@ Module ModuleOuvrir
                     Client.notes = New Cnotes
                     Client.ID = elm2.InnerText
                 End If
-                ' CInt is not guarded here or for Etat. Text that does not convert throws out of
-                ' OuvrirClients.
-                If elm2.LocalName = "IDB" Then Client.IDB = CInt(elm2.InnerText)
+                ' helperInt turns empty or non-numeric text into 0, here and for Etat.
+                If elm2.LocalName = "IDB" Then Client.IDB = helperInt(elm2.InnerText)
                 If elm2.LocalName = "nom" Then Client.nom = elm2.InnerText
                 If elm2.LocalName = "prenom" Then Client.prenom = elm2.InnerText
                 If elm2.LocalName = "batiment" Then Client.batiment = elm2.InnerText
@@ -87,7 +86,7 @@ Module ModuleOuvrir
 
                 '' * Informations propres à la relation B2C
                 '' * --------------------------------------
-                If elm2.LocalName = "Etat" Then Client.Etat = CInt(elm2.InnerText)
+                If elm2.LocalName = "Etat" Then Client.Etat = helperInt(elm2.InnerText)
                 If elm2.LocalName = "tendance" Then Client.tendance = elm2.InnerText
                 If elm2.LocalName = "commentaire" Then Client.commentaire = elm2.InnerText
                 If elm2.LocalName = "histo_fidelite" Then Client.histo_fidelite = elm2.InnerText

@@ -31,6 +31,7 @@ Module ModuleOuvrirCONSEIL
                     If elm2.LocalName = "commentaire" Then
                         Conseil.commentaire = elm2.InnerText
                         Conseils.Add(Conseil)
+                        Conseil = New Cconseil
                     End If
                 Next
             Next

@@ -77,9 +77,9 @@ Public Class NewListe
             ' Nothing.
             If leclient.tags Is Nothing Then leclient.tags = ""
             If leclient.issupp = 0 Then
-                ' An empty filter takes all contacts. Otherwise it is a case-insensitive substring
-                ' test on the whole tags string.
-                If sender2 = "" Or leclient.tags.ToLower.IndexOf(sender2) <> -1 Then
+                ' An empty filter takes all contacts. Otherwise it is a case-insensitive whole-tag
+                ' test on the space-separated tags.
+                If sender2 = "" Or (" " & leclient.tags.ToLower & " ").IndexOf(" " & sender2 & " ") <> -1 Then
                     Dim monc As New Cclient
                     monc.ID = leclient.ID
                     monc.IDB = leclient.IDB

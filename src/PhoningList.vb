@@ -132,6 +132,10 @@ Public Class PhoningList
         AppConfig.var_phoning = ComboPhoning.Text
 
 
+        ' Each row is disposed, which also takes it out of the panel.
+        While PanelListe.Controls.Count > 0
+            PanelListe.Controls(0).Dispose()
+        End While
         PanelListe.Controls.Clear()
         Dim cpt As Integer
         Dim numero_clt As Integer = 0

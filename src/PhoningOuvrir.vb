@@ -34,13 +34,13 @@ Module PhoningOuvrir
                 End If
 
                 If nodeprop.LocalName = "IDB" Then
-                    ' IDB must parse as an integer, and it is normalised: "007" becomes "7".
-                    ' Non-numeric text throws here.
-                    newClient.IDB = CStr(CInt(nodeprop.InnerText))
+                    ' IDB is normalised: "007" becomes "7". helperInt turns empty or non-numeric
+                    ' text into 0, here and for intouch.
+                    newClient.IDB = CStr(helperInt(nodeprop.InnerText))
                 End If
                 
                 If nodeprop.LocalName = "intouch" Then
-                    newClient.intouch = CInt(nodeprop.InnerText)
+                    newClient.intouch = helperInt(nodeprop.InnerText)
                 End If
 
                 If nodeprop.LocalName = "commentaire" Then

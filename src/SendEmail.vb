@@ -12,21 +12,22 @@ Public Class SendEmail
     Public Sub SendEmailMessage(ByVal strTo() As String, ByVal strSubject As String, ByVal strMessage As String, ByVal fileList() As String)
         Try
             For Each MailTo As String In strTo
-                Dim MsgMail As New MailMessage(New MailAddress(p_mail_from), New MailAddress(MailTo))
-                MsgMail.BodyEncoding = System.Text.Encoding.Default
-                MsgMail.Subject = strSubject.Trim
-                MsgMail.Body = strMessage.Trim & vbCrLf
-                MsgMail.Priority = MailPriority.High
-                MsgMail.IsBodyHtml = True
-                For Each file As String In fileList
-                    If (file <> "") Then
-                        Dim s As New Attachment(file)
-                        MsgMail.Attachments.Add(s)
-                    End If
-                Next
-                Dim Smtp As New SmtpClient
-                Smtp.Host = "10.10.10.10"
-                Smtp.Send(MsgMail)
+                Using MsgMail As New MailMessage(New MailAddress(p_mail_from), New MailAddress(MailTo))
+                    MsgMail.BodyEncoding = System.Text.Encoding.Default
+                    MsgMail.Subject = strSubject.Trim
+                    MsgMail.Body = strMessage.Trim & vbCrLf
+                    MsgMail.Priority = MailPriority.High
+                    MsgMail.IsBodyHtml = True
+                    For Each file As String In fileList
+                        If (file <> "") Then
+                            Dim s As New Attachment(file)
+                            MsgMail.Attachments.Add(s)
+                        End If
+                    Next
+                    Dim Smtp As New SmtpClient
+                    Smtp.Host = "10.10.10.10"
+                    Smtp.Send(MsgMail)
+                End Using
             Next
         Catch ex As Exception
             MsgBox(ex.Message)

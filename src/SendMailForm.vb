@@ -474,11 +474,11 @@ Public Class SendMailForm
             Timerlauchmail.Enabled = False
             Cursor = Cursors.Arrow
         End If
-        ' Nothing in this form clears WriteUserFolder.errormail. After the first failure, every
-        ' later tick adds to nberror, so the run stops on the sixth tick after a failure even if
-        ' later sends succeed.
+        ' Each failed send adds one to nberror and is then cleared, so the run stops at the sixth
+        ' failure.
         If WriteUserFolder.errormail Then
             nberror = nberror + 1
+            WriteUserFolder.errormail = False
             If nberror > 5 Then
                 Me.BtnLancer.Enabled = True
                 Me.BtnTest.Enabled = True
@@ -564,9 +564,9 @@ Public Class SendMailForm
 
     Private Sub BtnCopyMails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCopyMails.Click
         Dim i As Integer
+        StringMails = ""
         For i = 0 To MailsClient.Count - 1
-            ' StringMails is reset only by chargebyfiltres, so repeated clicks append the list
-            ' again. Each address ends with ";".
+            ' Each address ends with ";".
             StringMails &= MailsClient.Item(i).mail & ";"
         Next
         ' An empty list leaves the clipboard unchanged.

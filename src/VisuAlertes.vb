@@ -8,7 +8,11 @@ Public Class VisuAlertes
         rechercheAlertes()
     End Sub
     Friend Sub rechercheAlertes()
-        ' Clearing first lets this run again as a refresh without duplicating entries.
+        ' Clearing first lets this run again as a refresh without duplicating entries. Each entry
+        ' is disposed, which also takes it out of the panel.
+        While PanelListe.Controls.Count > 0
+            PanelListe.Controls(0).Dispose()
+        End While
         PanelListe.Controls.Clear()
         Dim i As Integer = 0
         Dim cli As Cclient

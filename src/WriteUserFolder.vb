@@ -125,11 +125,12 @@ Module WriteUserFolder
             r = True
         Else
             Try
-                FileOpen(1, sFile, OpenMode.Input)
+                FileOpen(1, sFile, OpenMode.Output)
                 PrintLine(1, texte)
                 FileClose(1)
                 s = True
             Catch Excep As Exception
+                FileClose(1)
                 MessagesErr = MessagesErr & "3: " & Excep.Message & vbCrLf
             End Try
             Try
@@ -252,7 +253,7 @@ Module WriteUserFolder
     ''' <summary>
     ''' Returns only the file name, with the resized copy stored in UserFolder\mylogo. Cancelling
     ''' returns "" and writes nothing. Any older copy is deleted first, and a failed resize is
-    ''' retried once.
+    ''' retried once; when the retry fails too, "" is returned.
     ''' </summary>
     Public Function AquerirIMG() As String
         Dim fdlg As OpenFileDialog
@@ -282,6 +283,7 @@ Module WriteUserFolder
                 Try
                     SimplifieImageToIE(fdlg.FileName, copiepath)
                 Catch ex1 As Exception
+                    retnom = ""
                 End Try
             End Try
         End If
@@ -328,7 +330,8 @@ Module WriteUserFolder
     End Sub
     ''' <summary>
     ''' Scales images taller than 80 px to 80 px high, keeping the ratio. For example, 400x200
-    ''' becomes 160x80. Image.FromFile keeps the source locked until the Dispose below.
+    ''' becomes 160x80. Image.FromFile keeps the source locked until the Dispose below. A failed
+    ''' save reaches the caller.
     ''' </summary>
     Public Sub SimplifieImageToIE(ByVal FileSource As String, ByVal FileImg As String)
         Dim ImgOrig As Drawing.Image = Drawing.Image.FromFile(FileSource)
@@ -355,14 +358,13 @@ Module WriteUserFolder
         grph.DrawImage(ImgOrig, 0, 0, width, height)
         Try
             ' Through a stream, so that MONO_IOMAP maps the path's backslashes.
-            Dim flux As New FileStream(FileImg, FileMode.Create)
-            bmp.Save(flux, myImageCodecInfo, myEncoderParameters)
-            flux.Close()
-        Catch ex As Exception
-        End Try
-        Try
+            Using flux As New FileStream(FileImg, FileMode.Create)
+                bmp.Save(flux, myImageCodecInfo, myEncoderParameters)
+            End Using
+        Finally
+            grph.Dispose()
+            bmp.Dispose()
             ImgOrig.Dispose()
-        Catch ex As Exception
         End Try
     End Sub
     Private Function GetEncoderInfo(ByVal mimeType As String) As Imaging.ImageCodecInfo

@@ -32,12 +32,15 @@ Public Class recupConnect
 
             monInternetRequest = WebRequest.Create(connexion_string)
             myInternetResponse = monInternetRequest.GetResponse()
-            ' Bytes above 127 do not survive ASCII decoding, so accented letters come through only
-            ' as tokens that traduct turns back into characters.
-            receiveStream = New StreamReader(myInternetResponse.GetResponseStream(), System.Text.Encoding.ASCII)
-            rep = receiveStream.ReadToEnd()
-            myInternetResponse.Close()
-            receiveStream.Close()
+            ' The response is released even when reading its body fails.
+            Using myInternetResponse
+                ' Bytes above 127 do not survive ASCII decoding, so accented letters come through only
+                ' as tokens that traduct turns back into characters.
+                receiveStream = New StreamReader(myInternetResponse.GetResponseStream(), System.Text.Encoding.ASCII)
+                rep = receiveStream.ReadToEnd()
+                myInternetResponse.Close()
+                receiveStream.Close()
+            End Using
 
         Catch ex As Exception
             rep = "error"

@@ -11,17 +11,18 @@ Public Class Synchro
     Private Sub Synchro_All()
 
         Try
-            ' The timer is never stopped here, so this only changes the gap between ticks from 1
-            ' to 3 seconds.
+            ' The timer is stopped when the merge fails, so this only changes the gap between ticks
+            ' from 1 to 3 seconds.
             TimerExecute.Interval = 3000
 
-            ' If the shared file is missing, nothing is written and Cancel is enabled so the form
-            ' can be closed.
+            ' If the shared file is missing, nothing is written, the timer stops and Cancel is
+            ' enabled so the form can be closed.
             If File.Exists(AppConfig.connexion_base) Then
                 BaseGlobale = ModuleOuvrir.OuvrirClients(AppConfig.connexion_base)
                 addLog("Chargement Base")
             Else
                 BtnCancel.Enabled = True
+                TimerExecute.Enabled = False
                 addLog("Fichier base introuvable !!")
                 Exit Sub
             End If
@@ -120,15 +121,17 @@ Public Class Synchro
 
                     If NoteRem.isnew Then
                         Dim ClientGlob As Cclient = BaseGlobale.GetByID(Cclientact.ID)
-                        If ClientGlob IsNot Nothing Then
+                        ' A new client was added above as the same object, with its notes.
+                        If ClientGlob IsNot Nothing And ClientGlob IsNot Cclientact Then
                             ClientGlob.notes.Add(NoteRem)
                             addLog("Ajout - Transac " & NoteRem.commentaire & NoteRem.valuP)
                         End If
                     End If
-                    ' A note that is both new and modified is only added, never updated here.
+                    ' A note that is both new and modified is only added, never updated here. One no
+                    ' longer in the shared record is skipped.
                     If NoteRem.ismodif And Not (NoteRem.isnew) Then
                         Dim ClientGlob As Cclient = BaseGlobale.GetByID(Cclientact.ID)
-                        If ClientGlob IsNot Nothing Then
+                        If ClientGlob IsNot Nothing AndAlso ClientGlob.notes.GetByID(NoteRem.ID) IsNot Nothing Then
 
                             ClientGlob.notes.GetByID(NoteRem.ID).commentaire = NoteRem.commentaire
                             ClientGlob.notes.GetByID(NoteRem.ID).valu = NoteRem.valu
@@ -158,6 +161,7 @@ Public Class Synchro
             addLog(ex.Message)
             ' After a failure, the Cancel button becomes the only way to close the form.
             BtnCancel.Enabled = True
+            TimerExecute.Enabled = False
         End Try
 
 

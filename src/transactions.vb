@@ -73,11 +73,11 @@ Public Class transactions
             chargeNotes() ' recharge notes
             TransacCombo.Text = "" ' remet le champs comboBox à vide
 
-            ' mem_transaction is a space-terminated list of known labels. A label goes into the
-            ' combo and the list only when it is not already there.
-            If mem_transaction.IndexOf(transac.commentaire & " ") = -1 Then
+            ' mem_transaction is a list of known labels, each ending with a line feed. A label goes
+            ' into the combo and the list only when it is not already there.
+            If (vbLf & mem_transaction).IndexOf(vbLf & transac.commentaire & vbLf) = -1 Then
                 TransacCombo.Items.Add(transac.commentaire)
-                mem_transaction = mem_transaction & transac.commentaire.Trim & " " ' pour qu'il soit accessible de la fiche client
+                mem_transaction = mem_transaction & transac.commentaire.Trim & vbLf ' pour qu'il soit accessible de la fiche client
             End If
         End If
 

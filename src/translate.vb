@@ -105,7 +105,7 @@ Module translate
 
 
             MESS_Phonning = "List phoning"
-            Label_CDernier = "LastTest : "
+            Label_CDernier = "Last: "
             TRAD_Titre = "Title :"
 
 

@@ -25,4 +25,25 @@ Public Class DemarrageTests
         Assert.True(File.Exists(CRM(d) & "/basecontact.xml"))
         Assert.True(File.Exists(CRM(d) & "/AppConfig.xml"))
     End Sub
+
+    <Fact>
+    Public Sub LaBaseRelueGardeChaqueClientEtChaqueNote()
+        ' Des identifiants dont l'un est contenu dans l'autre, et un IDB vide.
+        Dim douze = Client("Martin", "Paul", "paul@example.org")
+        douze.ID = "12"
+        Dim un = Client("Durand", "Anne", "anne@example.org")
+        un.ID = "1"
+        un.notes.Add(New Cnote With {.ID = "Nt12", .commentaire = "Vin", .valu = "20"})
+        un.notes.Add(New Cnote With {.ID = "Nt1", .commentaire = "Pain", .valu = "2"})
+        Dim d = DossierAvecClients(douze, un)
+        Dim fichier = CRM(d) & "/basecontact.xml"
+        File.WriteAllText(fichier, File.ReadAllText(fichier).Replace("<IDB>1</IDB>", "<IDB></IDB>"))
+        SurUI(Sub()
+                  Dim f = Demarrer()
+                  Assert.Equal(2, f.BaseClients.Count)
+                  Assert.Equal(2, f.BaseClients.GetByID("1").notes.Count)
+                  Fermer(f)
+              End Sub)
+        Assert.Equal(2, ModuleOuvrir.OuvrirClients(fichier).Count)
+    End Sub
 End Class

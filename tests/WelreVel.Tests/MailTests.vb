@@ -104,8 +104,21 @@ Public Class MailTests
                       m.TextSearch.Text = "durand"
                       m.BtnDefineList.PerformClick()
                       m.BtnTest.PerformClick()
+                      ' Le second compte est relu au démarrage suivant.
+                      m.BtnOptions.PerformClick()
+                      Dim p = Application.OpenForms.OfType(Of ParametreMail).Single()
+                      p.CheckAssoc.Checked = True
+                      p.t_smtpUser2.Text = "second@example.org"
+                      p.t_smtpPassword2.Text = "secret2"
+                      p.BtnSave.PerformClick()
                       m.Close()
                       Fermer(f)
+                      AppConfig.p_smtpuser2 = ""
+                      AppConfig.p_smtpPassword2 = ""
+                      Fermer(Demarrer())
+                      Assert.Equal({"second@example.org", "secret2"}, {AppConfig.p_smtpuser2, AppConfig.p_smtpPassword2})
+                      AppConfig.p_smtpuser2 = ""
+                      AppConfig.p_smtpPassword2 = ""
                   End Sub)
             Assert.Equal({"test@example.org Offre Bonjour Paul Martin de Lyon",
                           "paul@example.org Offre Bonjour Paul Martin de Lyon",
@@ -136,6 +149,29 @@ Public Class MailTests
                   m.Close()
                   Fermer(f)
               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnEchecNArretePasLEnvoiAuxSuivants()
+        Using smtp As New ServeurSMTP()
+            Dim clients = Enumerable.Range(1, 6).Select(Function(i) Client("Client" & i, "", "c" & i & "@example.org")).ToList()
+            clients.Insert(0, Client("Faux", "Mail", "faux@"))
+            DossierAvecClients(clients.ToArray())
+            SurUI(Sub()
+                      Dim f = Demarrer()
+                      Dim m = Ouvrir(f)
+                      Regler(m, smtp.Port)
+                      m.TextSubject.Text = "Offre"
+                      m.Timerlauchmail.Interval = 100
+                      m.BtnLancer.PerformClick()
+                      Attendre(6000)
+                      Assert.Equal(1, Lignes(m).Where(Function(l) l.BackColor = Color.Red).Count())
+                      Assert.Equal(6, Lignes(m).Where(Function(l) l.BackColor = Color.SpringGreen).Count())
+                      m.Close()
+                      Fermer(f)
+                  End Sub)
+            Assert.Equal(6, smtp.Recus().Count)
+        End Using
     End Sub
 
     <Fact>

@@ -94,6 +94,7 @@ Public Class OptionsTests
     <Fact>
     Public Sub LaSynchroFusionneLesClientsNouveauxEtModifies()
         Dim paul = Client("Martin", "Paul", "paul@example.org")
+        paul.notes.Add(New Cnote With {.commentaire = "Pain", .valu = "2"})
         Dim d = DossierAvecClients(paul)
         Dim partagee = Path.Combine(d, "partagee.xml")
         Dim basePartagee As New Cclients
@@ -103,18 +104,37 @@ Public Class OptionsTests
         ModuleEnregistrement.SauvegardeClients(basePartagee, partagee)
         SurUI(Sub()
                   Dim f = Demarrer()
+                  ' Le niveau PRO, posé ici derrière la vérification de licence du démarrage. Un
+                  ' chemin partagé sans ".xml" laisse lire la base locale.
+                  AppConfig.VersionNumber = 2
+                  AppConfig.base_distante = True
+                  AppConfig.connexion_base = Path.Combine(d, "partagee.txt")
+                  Appeler(f, "connexion")
+                  AppConfig.base_distante = False
+                  Assert.Equal(1, f.BaseClients.Count)
                   f.choseclient(f.BaseClients.Item(0))
                   f.T_Ville.Text = "Nantes"
                   Declencher(f.T_Ville, "Leave")
                   f.transac.TransacCombo.Text = "Vin"
                   f.transac.transacvalue.Text = "12"
                   f.transac.BtnAdd.PerformClick()
+                  ' "Pain", modifiée ici, n'est pas dans la base partagée.
+                  Attendre(600)
+                  Declencher(f.P_edit_transactions, "Click")
+                  Dim pain = f.transac.PanelAllnotes.Controls.OfType(Of lignetransac).Last()
+                  pain.T_Valeur.Text = "5"
+                  Declencher(pain.T_Valeur, "Leave")
+                  Declencher(f.P_edit_transactions, "Click")
                   Saisie = "3"
                   Declencher(f.GestFidelite, "Click")
                   Declencher(f.PaddNC, "Click")
                   f.T_Nom.Text = "Neuf"
                   f.T_Mail.Text = "neuf@example.org"
                   f.BtnAddValid.PerformClick()
+                  f.transac.TransacCombo.Text = "Thé"
+                  f.transac.transacvalue.Text = "4"
+                  f.transac.BtnAdd.PerformClick()
+                  Dim neuf = f.EditClient
 
                   AppConfig.connexion_base = partagee
                   Dim s As New Synchro
@@ -122,6 +142,7 @@ Public Class OptionsTests
                   Appeler(s, "Synchro_All")
                   s.TimerClose.Enabled = False
                   Assert.Contains("Syncr OK", s.TextLog.Text)
+                  Assert.Equal(1, neuf.notes.Count)
                   s.Dispose()
                   Fermer(f)
               End Sub)
@@ -130,5 +151,6 @@ Public Class OptionsTests
         Assert.Equal("Nantes", fusion.Item(0).commune)
         Assert.Equal("Vin", fusion.Item(0).notes.Item(0).commentaire)
         Assert.Equal(-3, fusion.Item(0).delta_fidelite)
+        Assert.Equal("Thé", fusion.Item(2).notes.Item(0).commentaire)
     End Sub
 End Class

@@ -7,7 +7,9 @@ Public Class PhoningTests
         vip1.tags = "Vip "
         Dim vip2 = Client("Durand", "Anne", "anne@example.org")
         vip2.tags = "Vip Amis "
-        Dim d = DossierAvecClients(vip1, Client("Petit", "Luc", "luc@example.org"), vip2)
+        Dim petit = Client("Petit", "Luc", "luc@example.org")
+        petit.tags = "Supervip "
+        Dim d = DossierAvecClients(vip1, petit, vip2)
         Dim fichier = CRM(d) & "/phoning/Rappels.xml"
         SurUI(Sub()
                   Dim f = Demarrer()
@@ -33,6 +35,8 @@ Public Class PhoningTests
                   lignes(1).TextCommentaire.Text = "Rappeler lundi"
                   Declencher(lignes(1).TextCommentaire, "KeyUp", New KeyEventArgs(Keys.I))
                   liste.Close()
+                  ' Une autre liste, dont un champ ne se lit pas comme un nombre.
+                  File.WriteAllText(CRM(d) & "/phoning/Autre.xml", "<d><Client><ID>" & petit.ID & "</ID><IDB>2</IDB><intouch>x</intouch><commentaire /><end>end</end></Client></d>")
 
                   Declencher(f.Phonning, "Click")
                   Attendre(300)
@@ -42,10 +46,13 @@ Public Class PhoningTests
                   Dim anne = liste.PanelListe.Controls.OfType(Of UserCall).Last()
                   Assert.Equal(1, anne.obj_Client.intouch)
                   Assert.Equal("Rappeler lundi", anne.TextCommentaire.Text)
+                  liste.ComboPhoning.SelectedItem = "Autre"
+                  Assert.Equal({"PETIT LUC"}, liste.PanelListe.Controls.OfType(Of UserCall).Select(Function(l) l.NomPrenom.Text))
+                  liste.ComboPhoning.SelectedItem = "Rappels"
 
                   Declencher(liste.DeleteList, "Click")
                   Assert.False(File.Exists(fichier))
-                  Assert.Empty(liste.ComboPhoning.Items)
+                  Assert.Equal({"Autre"}, liste.ComboPhoning.Items.Cast(Of Object).Select(Function(o) o.ToString()))
                   liste.Close()
                   Fermer(f)
               End Sub)
