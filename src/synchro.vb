@@ -11,8 +11,8 @@ Public Class Synchro
     Private Sub Synchro_All()
 
         Try
-            ' The timer is stopped when the merge fails, so this only changes the gap between ticks
-            ' from 1 to 3 seconds.
+            ' This changes the gap between ticks from 1 to 3 seconds. The timer is stopped below
+            ' when the shared file is missing or the merge fails.
             TimerExecute.Interval = 3000
 
             ' If the shared file is missing, nothing is written, the timer stops and Cancel is
