@@ -155,7 +155,7 @@ Public Class addTheme
 
     End Sub
 #Region "lien web"
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkCommand.LinkClicked
+    Private Sub LinkCommand_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkCommand.LinkClicked
         ' If no browser can be started, the address is shown in a message instead.
         Try
             System.Diagnostics.Process.Start("http://www.atelier-lumineux.example/welrevel.php")

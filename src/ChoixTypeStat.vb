@@ -12,19 +12,19 @@ Public Class ChoixTypeStat
         End If
         Dim nom_fichier As String
 
-        ' realiseStatististiquesPDF takes no path, so this name is only the file opened afterwards
+        ' realiseStatistiquesPDF takes no path, so this name is only the file opened afterwards
         ' and has to match where that method writes.
         nom_fichier = UserFolder & "/Temp/Statistiques.pdf"
         Me.Cursor = Cursors.WaitCursor
         Dim stts As New Cls_Stat(fp_p)
-        stts.realiseStatististiquesPDF()
+        stts.realiseStatistiquesPDF()
         Try
             ' A Process whose FileName is a document opens it in the program associated with .pdf.
             ' Close only frees this Process object and leaves the viewer running.
-            Dim replace As New System.Diagnostics.Process()
-            replace.StartInfo.FileName = nom_fichier
-            replace.Start()
-            replace.Close()
+            Dim lecteurPDF As New System.Diagnostics.Process()
+            lecteurPDF.StartInfo.FileName = nom_fichier
+            lecteurPDF.Start()
+            lecteurPDF.Close()
         Catch ex As Exception
             MsgBox("Erreur Ouverture Fichier !! Fichier déjà ouvert ???")
         End Try
@@ -44,10 +44,10 @@ Public Class ChoixTypeStat
         Dim stts As New Cls_Stat(fp_p)
         stts.listeClientsPDF()
         Try
-            Dim replace As New System.Diagnostics.Process()
-            replace.StartInfo.FileName = nom_fichier
-            replace.Start()
-            replace.Close()
+            Dim lecteurPDF As New System.Diagnostics.Process()
+            lecteurPDF.StartInfo.FileName = nom_fichier
+            lecteurPDF.Start()
+            lecteurPDF.Close()
         Catch ex As Exception
             MsgBox("Erreur Ouverture Fichier !! Fichier déjà ouvert ???")
         End Try
@@ -112,10 +112,10 @@ Public Class ChoixTypeStat
         Dim stts As New Cls_Stat(fp_p)
         stts.listeClientsDate()
         Try
-            Dim replace As New System.Diagnostics.Process()
-            replace.StartInfo.FileName = nom_fichier
-            replace.Start()
-            replace.Close()
+            Dim lecteurPDF As New System.Diagnostics.Process()
+            lecteurPDF.StartInfo.FileName = nom_fichier
+            lecteurPDF.Start()
+            lecteurPDF.Close()
         Catch ex As Exception
             MsgBox("Erreur Ouverture Fichier !! Fichier déjà ouvert ???")
         End Try
@@ -150,10 +150,10 @@ Public Class ChoixTypeStat
         stts.TitrePhr = ligne_total
         stts.realiseRepartitionAgePDF(nom_fichier)
         Try
-            Dim replace As New System.Diagnostics.Process()
-            replace.StartInfo.FileName = nom_fichier
-            replace.Start()
-            replace.Close()
+            Dim lecteurPDF As New System.Diagnostics.Process()
+            lecteurPDF.StartInfo.FileName = nom_fichier
+            lecteurPDF.Start()
+            lecteurPDF.Close()
         Catch ex As Exception
             MsgBox("Erreur Ouverture Fichier !! Fichier déjà ouvert ???")
         End Try

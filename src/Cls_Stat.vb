@@ -22,7 +22,7 @@ Public Class Cls_Stat
     ''' total_transac as the home page ranks them: highest first, only totals above zero, the
     ''' earlier customer first on a tie.
     ''' </summary>
-    Public Sub realiseStatististiquesPDF()
+    Public Sub realiseStatistiquesPDF()
         ecrirePDF("Statistiques.pdf", translate.MESS_stat)
     End Sub
 

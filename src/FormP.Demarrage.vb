@@ -314,12 +314,12 @@ Partial Public Class FormP
             Me.Visible = False
         Else
             SauvegardeAll()
-            Fospalsh.Close()
+            FoSplash.Close()
         End If
 
     End Sub
 
-    Private Sub FormP_Load1(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormP_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         translate.FoP = Me
         ' This runs first because the license check sets AppConfig.VersionNumber, which

@@ -38,7 +38,7 @@ Partial Class FormP
         Me.Lb_prenom = New System.Windows.Forms.Label()
         Me.Lb_Nom = New System.Windows.Forms.Label()
         Me.BtnAddValid = New System.Windows.Forms.Button()
-        Me.LabelSerachMin = New System.Windows.Forms.Label()
+        Me.LabelSearchMin = New System.Windows.Forms.Label()
         Me.LabelSearch = New System.Windows.Forms.Label()
         Me.GroupInfos = New System.Windows.Forms.GroupBox()
         Me.P_edit_transactions = New System.Windows.Forms.PictureBox()
@@ -503,18 +503,18 @@ Partial Class FormP
         Me.BtnAddValid.UseVisualStyleBackColor = True
         Me.BtnAddValid.Visible = False
         '
-        'LabelSerachMin
+        'LabelSearchMin
         '
-        Me.LabelSerachMin.AutoSize = True
-        Me.LabelSerachMin.BackColor = System.Drawing.Color.Transparent
-        Me.LabelSerachMin.Font = New System.Drawing.Font("Palatino Linotype", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelSerachMin.ForeColor = System.Drawing.Color.White
-        Me.LabelSerachMin.Location = New System.Drawing.Point(546, 505)
-        Me.LabelSerachMin.Name = "LabelSerachMin"
-        Me.LabelSerachMin.Size = New System.Drawing.Size(56, 18)
-        Me.LabelSerachMin.TabIndex = 21
-        Me.LabelSerachMin.Text = "Label12"
-        Me.LabelSerachMin.Visible = False
+        Me.LabelSearchMin.AutoSize = True
+        Me.LabelSearchMin.BackColor = System.Drawing.Color.Transparent
+        Me.LabelSearchMin.Font = New System.Drawing.Font("Palatino Linotype", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelSearchMin.ForeColor = System.Drawing.Color.White
+        Me.LabelSearchMin.Location = New System.Drawing.Point(546, 505)
+        Me.LabelSearchMin.Name = "LabelSearchMin"
+        Me.LabelSearchMin.Size = New System.Drawing.Size(56, 18)
+        Me.LabelSearchMin.TabIndex = 21
+        Me.LabelSearchMin.Text = "Label12"
+        Me.LabelSearchMin.Visible = False
         '
         'LabelSearch
         '
@@ -1447,7 +1447,7 @@ Partial Class FormP
         Me.Controls.Add(Me.LinkLabel1)
         Me.Controls.Add(Me.P_Help)
         Me.Controls.Add(Me.Marketing_Infos)
-        Me.Controls.Add(Me.LabelSerachMin)
+        Me.Controls.Add(Me.LabelSearchMin)
         Me.Controls.Add(Me.PanelSocial)
         Me.Controls.Add(Me.PanelStart)
         Me.Controls.Add(Me.LabelSearch)

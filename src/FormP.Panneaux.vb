@@ -121,7 +121,7 @@ Partial Public Class FormP
             LastContactTXT.LinkColor = Color.White
             LastContactTXT.ForeColor = Color.White
             LastContactTXT.TextAlign = ContentAlignment.MiddleLeft
-            LastContactTXT.Font = LabelSerachMin.Font
+            LastContactTXT.Font = LabelSearchMin.Font
             AddHandler LastContactTXT.Click, AddressOf loadLastEdit
             LastContactTXT.BackColor = Color.Transparent
             PanelLastContact.Controls.Add(LastContactTXT)
@@ -138,7 +138,7 @@ Partial Public Class FormP
             LabFace.ForeColor = Color.White
 
             LabFace.AutoSize = False
-            LabFace.Font = LabelSerachMin.Font
+            LabFace.Font = LabelSearchMin.Font
             LabFace.BackColor = Color.Transparent
             AddHandler LabFace.Click, AddressOf SocialFaceBook
             PanelSocial.Controls.Add(LabFace)
@@ -152,7 +152,7 @@ Partial Public Class FormP
             LabGoogle.LinkColor = Color.White
             LabGoogle.ForeColor = Color.White
             LabGoogle.AutoSize = False
-            LabGoogle.Font = LabelSerachMin.Font
+            LabGoogle.Font = LabelSearchMin.Font
             LabGoogle.BackColor = Color.Transparent
             AddHandler LabGoogle.Click, AddressOf SocialGooglePlus
             PanelSocial.Controls.Add(LabGoogle)
@@ -175,7 +175,7 @@ Partial Public Class FormP
                 LabBuy.LinkColor = Color.White
                 LabBuy.ForeColor = Color.White
                 LabBuy.AutoSize = False
-                LabBuy.Font = LabelSerachMin.Font
+                LabBuy.Font = LabelSearchMin.Font
                 LabBuy.BackColor = Color.Transparent
                 AddHandler LabBuy.Click, AddressOf LinkBuy
                 PanelBuy.Controls.Add(LabBuy)
@@ -945,10 +945,10 @@ Partial Public Class FormP
         Dim fiche As New Cls_FicheClients(Me, EditClient)
         fiche.realiseFicheClientPDF(nom_fichier)
         Try
-            Dim replace As New System.Diagnostics.Process()
-            replace.StartInfo.FileName = nom_fichier
-            replace.Start()
-            replace.Close()
+            Dim lecteurPDF As New System.Diagnostics.Process()
+            lecteurPDF.StartInfo.FileName = nom_fichier
+            lecteurPDF.Start()
+            lecteurPDF.Close()
         Catch ex As Exception
             MsgBox("Erreur Ouverture Fichier !! Fichier déjà ouvert ???")
         End Try

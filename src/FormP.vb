@@ -166,7 +166,7 @@ Partial Public Class FormP
     Friend WithEvents PanelSocial As System.Windows.Forms.Panel
     Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
     Friend WithEvents FicheClient As System.Windows.Forms.PictureBox
-    Friend WithEvents LabelSerachMin As System.Windows.Forms.Label
+    Friend WithEvents LabelSearchMin As System.Windows.Forms.Label
     Friend WithEvents RechercheAvance As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ComboDossier As System.Windows.Forms.ComboBox
     Friend WithEvents Lb_suivi_par As System.Windows.Forms.Label

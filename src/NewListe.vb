@@ -19,8 +19,8 @@ Public Class NewListe
         notags = True
         Dim monclient As Cclient
 
-        For i As Integer = 0 To FoP.baseclients.Count - 1
-            monclient = FoP.baseclients.Item(i)
+        For i As Integer = 0 To FoP.BaseClients.Count - 1
+            monclient = FoP.BaseClients.Item(i)
 
             If monclient.issupp = 0 Then loadtagstosuggest(monclient.tags)
 
@@ -53,33 +53,33 @@ Public Class NewListe
     End Sub
 
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
+    Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
         Dim leclientsel As New Cclients
         Dim leclient As Cclient
-        Dim sender2 As String = ""
+        Dim groupeChoisi As String = ""
 
         'selection du tags
         If RadioChoice2.Checked Then
             'quand le tag est vide 
             Try
-                ' With no group selected, SelectedItem is Nothing and the call throws. sender2
+                ' With no group selected, SelectedItem is Nothing and the call throws. groupeChoisi
                 ' then stays empty, so every active contact is taken.
-                sender2 = ListBoxGroupes.SelectedItem.ToString.ToLower
+                groupeChoisi = ListBoxGroupes.SelectedItem.ToString.ToLower
             Catch ex As Exception
-                sender2 = ""
+                groupeChoisi = ""
             End Try
         End If
 
         'chargegment du phoning 
-        For i As Integer = 0 To FoP.baseclients.Count - 1
-            leclient = FoP.baseclients.Item(i)
-            ' This writes back into the shared baseclients entry so that ToLower cannot fail on
+        For i As Integer = 0 To FoP.BaseClients.Count - 1
+            leclient = FoP.BaseClients.Item(i)
+            ' This writes back into the shared BaseClients entry so that ToLower cannot fail on
             ' Nothing.
             If leclient.tags Is Nothing Then leclient.tags = ""
             If leclient.issupp = 0 Then
                 ' An empty filter takes all contacts. Otherwise it is a case-insensitive whole-tag
                 ' test on the space-separated tags.
-                If sender2 = "" Or (" " & leclient.tags.ToLower & " ").IndexOf(" " & sender2 & " ") <> -1 Then
+                If groupeChoisi = "" Or (" " & leclient.tags.ToLower & " ").IndexOf(" " & groupeChoisi & " ") <> -1 Then
                     Dim monc As New Cclient
                     monc.ID = leclient.ID
                     monc.IDB = leclient.IDB
@@ -118,7 +118,7 @@ Public Class NewListe
 
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles BtnFermer.Click
+    Private Sub BtnFermer_Click(sender As Object, e As EventArgs) Handles BtnFermer.Click
         Me.Close()
     End Sub
 

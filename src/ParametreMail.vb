@@ -3,7 +3,7 @@
 ''' AppConfig as the user types, while account and address fields reach AppConfig only on Save.
 ''' </summary>
 Public Class ParametreMail
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnClose.Click
+    Private Sub BtnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnClose.Click
         Me.Close()
     End Sub
 

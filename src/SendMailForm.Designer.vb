@@ -44,7 +44,7 @@ Partial Class SendMailForm
         Me.Lb_con_group = New System.Windows.Forms.Label()
         Me.Lb_objet = New System.Windows.Forms.Label()
         Me.TextSubject = New System.Windows.Forms.TextBox()
-        Me.Timerlauchmail = New System.Windows.Forms.Timer(Me.components)
+        Me.TimerLaunchMail = New System.Windows.Forms.Timer(Me.components)
         Me.BtnEditionAvance = New System.Windows.Forms.Button()
         Me.Lb_transact = New System.Windows.Forms.Label()
         Me.TextSumTransac = New System.Windows.Forms.TextBox()
@@ -234,9 +234,9 @@ Partial Class SendMailForm
         Me.TextSubject.Size = New System.Drawing.Size(235, 20)
         Me.TextSubject.TabIndex = 92
         '
-        'Timerlauchmail
+        'TimerLaunchMail
         '
-        Me.Timerlauchmail.Interval = 1500
+        Me.TimerLaunchMail.Interval = 1500
         '
         'BtnEditionAvance
         '
@@ -438,7 +438,7 @@ Partial Class SendMailForm
     Friend WithEvents Lb_con_group As System.Windows.Forms.Label
     Friend WithEvents Lb_objet As System.Windows.Forms.Label
     Friend WithEvents TextSubject As System.Windows.Forms.TextBox
-    Friend WithEvents Timerlauchmail As System.Windows.Forms.Timer
+    Friend WithEvents TimerLaunchMail As System.Windows.Forms.Timer
     Friend WithEvents BtnEditionAvance As System.Windows.Forms.Button
     Friend WithEvents Lb_transact As System.Windows.Forms.Label
     Friend WithEvents TextSumTransac As System.Windows.Forms.TextBox

@@ -193,7 +193,7 @@ Public Class SendMailForm
         CityClient = ""
         StringMails = ""
 
-        Dim searhtext As String = TextSearch.Text.ToLower
+        Dim searchtext As String = TextSearch.Text.ToLower
         Dim transac As String = TextTransaction.Text.ToLower
         Dim idlimit As Integer = -1
         If TextIDlimit.Text <> "" Then idlimit = ModuleOuvrir.trouveval(TextIDlimit.Text)
@@ -210,8 +210,8 @@ Public Class SendMailForm
                 If ch.issupp = 0 Then
                     ' The filters are OR-combined: matching any one non-empty filter selects the
                     ' contact.
-                    If searhtext <> "" Then
-                        If Not (ch.nom.ToLower.IndexOf(searhtext) = -1) Or Not (ch.prenom.ToLower.IndexOf(searhtext) = -1) Or Not (ch.mail.ToLower.IndexOf(searhtext) = -1) Then cont = True
+                    If searchtext <> "" Then
+                        If Not (ch.nom.ToLower.IndexOf(searchtext) = -1) Or Not (ch.prenom.ToLower.IndexOf(searchtext) = -1) Or Not (ch.mail.ToLower.IndexOf(searchtext) = -1) Then cont = True
                     End If
                     If transac <> "" Then
                         If Not (ch.alltransac.ToLower.IndexOf(transac) = -1) Then cont = True
@@ -236,7 +236,7 @@ Public Class SendMailForm
                     End If
 
                     ' With no filter set, every contact that is not deleted is selected.
-                    If searhtext = "" And transac = "" And Me.TextGroupe.Text = "" And somtransac = 0 Then cont = True
+                    If searchtext = "" And transac = "" And Me.TextGroupe.Text = "" And somtransac = 0 Then cont = True
 
                     ' Applied last, so it removes contacts that an earlier filter selected.
                     If Me.CheckNoMail.Checked Then
@@ -393,7 +393,7 @@ Public Class SendMailForm
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLancer.Click
+    Private Sub BtnLancer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLancer.Click
         Dim rt As MsgBoxResult = MsgBox("Voulez vous vraiment envoyer ce message à tous les utilisateurs ?", MsgBoxStyle.YesNoCancel)
         If rt = MsgBoxResult.Cancel Or rt = MsgBoxResult.No Then Exit Sub
 
@@ -404,7 +404,7 @@ Public Class SendMailForm
         End If
 
         ' Restarts at the first contact and clears the error count for a new run.
-        Lauch = 0
+        Launch = 0
         nberror = 0
 
 
@@ -422,20 +422,20 @@ Public Class SendMailForm
             End If
         End If
 
-        Timerlauchmail.Enabled = True
+        TimerLaunchMail.Enabled = True
     End Sub
 
-    Dim Lauch As Integer
+    Dim Launch As Integer
     ''' <summary>
     ''' Sends one message per tick so the UI stays responsive. The interval starts at 1500 ms and
     ''' grows by 125 ms per tick until it reaches 5000 ms (after 28 ticks). Nothing here resets it,
     ''' so a second run starts at the slower pace.
     ''' </summary>
-    Private Sub Timerlauchmail_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timerlauchmail.Tick
+    Private Sub TimerLaunchMail_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerLaunchMail.Tick
 
-        If Lauch < MailsClient.Count Then
+        If Launch < MailsClient.Count Then
 
-            Dim contact As Cclient = MailsClient.Item(Lauch)
+            Dim contact As Cclient = MailsClient.Item(Launch)
             ' Yellow means no usable address: empty, or without "@". The contact is skipped and
             ' not counted as an error.
             If contact.mail = "" Or contact.mail.IndexOf("@") = -1 Then
@@ -471,7 +471,7 @@ Public Class SendMailForm
         Else
             Me.BtnLancer.Enabled = True
             Me.BtnTest.Enabled = True
-            Timerlauchmail.Enabled = False
+            TimerLaunchMail.Enabled = False
             Cursor = Cursors.Arrow
         End If
         ' Each failed send adds one to nberror and is then cleared, so the run stops at the sixth
@@ -482,17 +482,17 @@ Public Class SendMailForm
             If nberror > 5 Then
                 Me.BtnLancer.Enabled = True
                 Me.BtnTest.Enabled = True
-                Timerlauchmail.Enabled = False
+                TimerLaunchMail.Enabled = False
                 Cursor = Cursors.Arrow
                 MsgBox("Erreur envoi mail! Regardez les options ou re-essayer plus tard")
                 Exit Sub
             End If
         End If
-        If Timerlauchmail.Interval < 5000 Then
-            Timerlauchmail.Interval = Timerlauchmail.Interval + 125
+        If TimerLaunchMail.Interval < 5000 Then
+            TimerLaunchMail.Interval = TimerLaunchMail.Interval + 125
         End If
         ' Advances even on the final tick, after the timer has been disabled.
-        Lauch += 1
+        Launch += 1
 
     End Sub
 

@@ -54,56 +54,56 @@ Module WriteUserFolder
         End If
         ' Rebuilt from the base path whatever the checks above found. Directory.CreateDirectory
         ' below creates any missing parent folders.
-        Dim Folder_1 As String = baseAllUserProfile.ToString & "\NorvoVel\CRM"
+        Dim Folder_CRM As String = baseAllUserProfile.ToString & "\NorvoVel\CRM"
 
 
-        Dim Folder_2_1 As String = Folder_1 & "\Temp"
-        If Not Directory.Exists(Folder_2_1) Then Directory.CreateDirectory(Folder_2_1)
+        Dim Folder_Temp As String = Folder_CRM & "\Temp"
+        If Not Directory.Exists(Folder_Temp) Then Directory.CreateDirectory(Folder_Temp)
 
-        Dim Folder_2_2 As String = Folder_1 & "\deco_stat"
-        If Not Directory.Exists(Folder_2_2) Then Directory.CreateDirectory(Folder_2_2)
+        Dim Folder_deco_stat As String = Folder_CRM & "\deco_stat"
+        If Not Directory.Exists(Folder_deco_stat) Then Directory.CreateDirectory(Folder_deco_stat)
 
-        Dim Folder_2_4 As String = Folder_1 & "\mylogo"
-        If Not Directory.Exists(Folder_2_4) Then Directory.CreateDirectory(Folder_2_4)
+        Dim Folder_mylogo As String = Folder_CRM & "\mylogo"
+        If Not Directory.Exists(Folder_mylogo) Then Directory.CreateDirectory(Folder_mylogo)
 
 
-        Dim Folder_2_8 As String = Folder_1 & "\modeles"
+        Dim Folder_modeles As String = Folder_CRM & "\modeles"
         ' A new folder gets a full copy of the bundled files. An existing one only gets files it
         ' lacks, and the html and css types are copied only in this branch. Existing files are
         ' never overwritten, so user edits survive.
-        If Not Directory.Exists(Folder_2_8) Then
-            Directory.CreateDirectory(Folder_2_8)
-            CopieRepertoire(Application.StartupPath & "\modeles", Folder_2_8)
+        If Not Directory.Exists(Folder_modeles) Then
+            Directory.CreateDirectory(Folder_modeles)
+            CopieRepertoire(Application.StartupPath & "\modeles", Folder_modeles)
         Else
-            CompleteRepertoire(Application.StartupPath & "\modeles", Folder_2_8)
+            CompleteRepertoire(Application.StartupPath & "\modeles", Folder_modeles)
         End If
 
-        Dim Folder_2_9 As String = Folder_1 & "\themes"
-        If Not Directory.Exists(Folder_2_9) Then
-            Directory.CreateDirectory(Folder_2_9)
-            CopieRepertoire(Application.StartupPath & "\themes", Folder_2_9)
+        Dim Folder_themes As String = Folder_CRM & "\themes"
+        If Not Directory.Exists(Folder_themes) Then
+            Directory.CreateDirectory(Folder_themes)
+            CopieRepertoire(Application.StartupPath & "\themes", Folder_themes)
         Else
-            CompleteRepertoire(Application.StartupPath & "\themes", Folder_2_9)
+            CompleteRepertoire(Application.StartupPath & "\themes", Folder_themes)
         End If
 
-        Dim Folder_2_11 As String = Folder_1 & "\nl_themes"
-        If Not Directory.Exists(Folder_2_11) Then
-            Directory.CreateDirectory(Folder_2_11)
-            CopieRepertoire(Application.StartupPath & "\nl_themes", Folder_2_11)
+        Dim Folder_nl_themes As String = Folder_CRM & "\nl_themes"
+        If Not Directory.Exists(Folder_nl_themes) Then
+            Directory.CreateDirectory(Folder_nl_themes)
+            CopieRepertoire(Application.StartupPath & "\nl_themes", Folder_nl_themes)
         Else
-            CompleteRepertoire(Application.StartupPath & "\nl_themes", Folder_2_11)
+            CompleteRepertoire(Application.StartupPath & "\nl_themes", Folder_nl_themes)
         End If
 
 
-        Dim Folder_2_13 As String = Folder_1 & "\phoning"
-        If Not Directory.Exists(Folder_2_13) Then Directory.CreateDirectory(Folder_2_13)
+        Dim Folder_phoning As String = Folder_CRM & "\phoning"
+        If Not Directory.Exists(Folder_phoning) Then Directory.CreateDirectory(Folder_phoning)
 
-        Dim Folder_ExportHtmlImg As String = Folder_1 & "\ExportHtmlImg"
+        Dim Folder_ExportHtmlImg As String = Folder_CRM & "\ExportHtmlImg"
         If Not Directory.Exists(Folder_ExportHtmlImg) Then Directory.CreateDirectory(Folder_ExportHtmlImg)
 
 
-        Dim Folder_2_18 As String = Folder_1 & "\backup"
-        If Not Directory.Exists(Folder_2_18) Then Directory.CreateDirectory(Folder_2_18)
+        Dim Folder_backup As String = Folder_CRM & "\backup"
+        If Not Directory.Exists(Folder_backup) Then Directory.CreateDirectory(Folder_backup)
 
     End Sub
 

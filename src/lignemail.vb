@@ -13,7 +13,7 @@ Public Class lignemail
 
     End Sub
 
-    Private Sub lignetransac_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub lignemail_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         ' Label gets 82% of row width: 286 pixels gives CInt(234.52) = 235.
         LabelNote.Width = CInt(Me.Width * 0.82)

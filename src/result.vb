@@ -32,7 +32,7 @@ Public Class result
         If fp IsNot Nothing Then fp.choseclient(objclient)
     End Sub
 
-    Private Sub Label1_Click(sender As Object, e As EventArgs) Handles LabelMail.Click
+    Private Sub LabelMail_Click(sender As Object, e As EventArgs) Handles LabelMail.Click
         If fp IsNot Nothing Then fp.choseclient(objclient)
     End Sub
 End Class

@@ -2,7 +2,7 @@ Public Class splashScreen
 
     Private Sub splashScreen_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        Fospalsh = Me
+        FoSplash = Me
     End Sub
 
     Private Sub TimerLaunch_Tick(sender As Object, e As EventArgs) Handles TimerLaunch.Tick

@@ -196,7 +196,7 @@ Public Class Synchro
 
     Private Sub TimerClose_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerClose.Tick
         ' Closes the splash form, then ends the process.
-        translate.Fospalsh.Close()
+        translate.FoSplash.Close()
         End
     End Sub
 

@@ -6,7 +6,7 @@ Module translate
 
     Public FoP As FormP
 
-    Public Fospalsh As splashScreen
+    Public FoSplash As splashScreen
     Public faP As VisuAlertes
 
     Public MESS_ContactsSimilaires As String = "Contacts similaires :"

@@ -146,7 +146,7 @@ Public Module Essai
         f.Close()
         Attendre(100)
         If translate.faP IsNot Nothing Then translate.faP.Close()
-        If Not Fospalsh.IsDisposed Then Fospalsh.Close()
+        If Not FoSplash.IsDisposed Then FoSplash.Close()
         Attendre(100)
     End Sub
 

@@ -162,7 +162,7 @@ Public Class MailTests
                       Dim m = Ouvrir(f)
                       Regler(m, smtp.Port)
                       m.TextSubject.Text = "Offre"
-                      m.Timerlauchmail.Interval = 100
+                      m.TimerLaunchMail.Interval = 100
                       m.BtnLancer.PerformClick()
                       Attendre(6000)
                       Assert.Equal(1, Lignes(m).Where(Function(l) l.BackColor = Color.Red).Count())
