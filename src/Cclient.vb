@@ -612,11 +612,9 @@ Public Class Cclients
         Dim res As Cclients = New Cclients
         Dim coll As ArrayList = New ArrayList
         Dim i As Integer
-        Dim D As Cclient = Nothing
         For i = 0 To (_CStructures.Count - 1)
             Dim b As Cclient = CType(_CStructures.Item(i), Cclient)
             If b.issupp = 0 Then
-                D = b
                 coll.Add(b.nom + b.prenom + b.ID)
             End If
         Next
@@ -629,8 +627,7 @@ Public Class Cclients
                 Dim b As Cclient = CType(_CStructures.Item(i), Cclient)
                 If b.issupp = 0 Then
                     If c = b.nom + b.prenom + b.ID Then
-                        D = b
-                        res.Add(D)
+                        res.Add(b)
                     End If
                 End If
             Next
@@ -642,11 +639,9 @@ Public Class Cclients
         Dim res As Cclients = New Cclients
         Dim coll As ArrayList = New ArrayList
         Dim i As Integer
-        Dim D As Cclient = Nothing
         For i = 0 To (_CStructures.Count - 1)
             Dim b As Cclient = CType(_CStructures.Item(i), Cclient)
             If b.issupp = 0 Then
-                D = b
                 coll.Add(b.toSortTime)
 
             End If
@@ -659,8 +654,7 @@ Public Class Cclients
                 Dim b As Cclient = CType(_CStructures.Item(i), Cclient)
                 If b.issupp = 0 Then
                     If c = b.toSortTime Then
-                        D = b
-                        res.Add(D)
+                        res.Add(b)
                     End If
                 End If
             Next
@@ -705,7 +699,6 @@ Public Class Cclients
     End Function
     Public Sub FindAllTime()
         Dim i As Integer
-        Dim D As Cclient = Nothing
         For i = 0 To (_CStructures.Count - 1)
             Dim b As Cclient = CType(_CStructures.Item(i), Cclient)
             ' A year below 1900 marks an unset start date; a Date left at its default has year 1.

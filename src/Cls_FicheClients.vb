@@ -47,8 +47,6 @@ Public Class Cls_FicheClients                                             ' ----
 
 #If W32bit Then
         '' ------------------------------------------------------------------
-        Dim heure As String = ""
-        heure = ControlChars.NewLine
 
         '-----------------------------------------------------------
         ' creation du fichier
@@ -295,12 +293,9 @@ Public Class Cls_FicheClients                                             ' ----
         ' is 0.0625, so cents are lost.
         Dim ttval As Single = 0
         Dim ik As Integer
-        Dim n As Integer
-        n = EditClient.notes.Count - 1
 
         Dim listdateTransation As New ArrayList
         Dim uneNote As Cnote
-        Dim cc As Cclient = Nothing
         For ik = 0 To EditClient.notes.Count - 1
             uneNote = EditClient.notes(ik)
             listdateTransation.Add(uneNote.toSort)
@@ -356,8 +351,6 @@ Public Class Cls_FicheClients                                             ' ----
                     ' The row shows valuP while the total adds trouveval(valu); both must describe
                     ' the same amount for the total to match the rows.
                     ttval += trouveval(uneNote.valu)
-
-                    n = n - 1
                 End If
             Next
 

@@ -41,8 +41,6 @@ Public Class Cls_ListeClients
     Private wp As PdfWriter
     Public Sub realiseListeClientsPDF(nameF As String)
 
-        Dim datestringformat As String = vbCrLf
-
         Dim filename As String
         filename = nameF ''    réellement forcé   
 
@@ -174,7 +172,6 @@ Public Class Cls_ListeClients
     ''' short of six.
     ''' </summary>
     Public Sub C_listeClient(doc As iTextSharp.text.Document)
-        Dim rowcount As Integer = 1
         Dim t As PdfPTable = New PdfPTable(6)
         ' LockedWidth makes the table use the 500-point TotalWidth instead of a width taken from
         ' the page.
@@ -185,7 +182,6 @@ Public Class Cls_ListeClients
             BaseClientImprime = New Cclients()
         End If
         Dim ListC As Cclients = BaseClientImprime.SortByAlpha()
-        Dim Montant As Double = 0.0
         addHeaderCellsLC(t)
         Dim cpt As Integer
         For cpt = 0 To ListC.Count - 1

@@ -38,8 +38,6 @@ Public Class Cls_RepartitionAge
 
     Public Sub realiseRepartitionAgePDF(nameF As String)
 
-        Dim datestringformat As String = vbCrLf
-
         Dim filename As String
         filename = nameF ''    réellement forcé   
 
@@ -166,7 +164,6 @@ Public Class Cls_RepartitionAge
     ''' must keep its span of 2 so that each row reaches six.
     ''' </summary>
     Public Sub C_repartitionTableau(doc As iTextSharp.text.Document)
-        Dim rowcount As Integer = 1
         Dim t As PdfPTable = New PdfPTable(6)
         t.TotalWidth = 500
         t.LockedWidth = True
@@ -176,7 +173,6 @@ Public Class Cls_RepartitionAge
             BaseClientImprime = New Cclients()
         End If
         Dim ListC As Cclients = BaseClientImprime
-        Dim Montant As Single = 0.0F
         Dim annees As String = " years"
         ' Only fr-FR gets " ans". Every other value gets " years", including it-IT, de-DE and the
         ' languages that fall back to French headers.

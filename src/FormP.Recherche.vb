@@ -1,9 +1,6 @@
 Partial Public Class FormP
     Inherits System.Windows.Forms.Form
 
-#Region "Variables"
-#End Region
-
 #Region "Methodes"
 
     'charger un client
@@ -340,7 +337,6 @@ Partial Public Class FormP
 
                 For i As Integer = 0 To (BaseClients.Count - 1)
                     albase = BaseClients.Item(i)
-                    Dim ajout As Boolean = False
                     If albase.issupp = 0 Then
                         ' Compares the typed last name with other last names and mails, not first
                         ' names. The loaded client matches itself as well.
@@ -409,7 +405,6 @@ Partial Public Class FormP
             Dim Balayage As Integer = 0
             For i As Integer = 0 To (BaseClients.Count - 1)
                 albase = BaseClients.Item(i)
-                Dim ajout As Boolean = False
                 If albase.issupp = 0 Then
                     If albase.intouch = 0 Then
 
@@ -460,24 +455,17 @@ Partial Public Class FormP
             LabelTop.BackColor = Color.Transparent
             PanelBest.Controls.Add(LabelTop)
 
-            Dim Total As Integer = 0
             Dim albase As Cclient
             Dim ligneTop As Integer = 25
 
-
-            Dim Balayage As Integer = 0
-
             'recherche le meilleur client
-            Total = Total + 1
-
-            Dim clientTampon2 As Cclient = Nothing
+            Dim clientTampon1 As Cclient = Nothing
 
 
             Dim caTampon As Single = 0
             Dim monca As Integer
             For monca = 0 To BaseClients.Count - 1
                 albase = BaseClients.Item(monca)
-                Dim ajout As Boolean = False
                 If albase.issupp = 0 Then
                     ' The test is strictly greater and starts from 0. So clients with a zero or
                     ' negative total are never ranked, and on a tie the earlier client in
@@ -485,7 +473,7 @@ Partial Public Class FormP
                     ' 2-first 300, then the second 300 at rank 3, and the zero never appears.
                     If albase.total_transac > caTampon Then
                         caTampon = albase.total_transac
-                        clientTampon2 = albase
+                        clientTampon1 = albase
                     End If
                 End If
             Next
@@ -493,138 +481,133 @@ Partial Public Class FormP
 
             Dim gauche As Integer = 10
 
-            If clientTampon2 IsNot Nothing Then
+            If clientTampon1 IsNot Nothing Then
                 Dim monresult As New lignerecent(Me)
                 monresult.Top = ligneTop
-                monresult.ID_Nt = clientTampon2.ID
-                monresult.objclient = clientTampon2
+                monresult.ID_Nt = clientTampon1.ID
+                monresult.objclient = clientTampon1
                 monresult.Left = gauche
-                monresult.LabelNote.Text = "1-" & clientTampon2.nom & " " & clientTampon2.prenom & " [" & clientTampon2.total_transac.ToString & AppConfig.var_devise & "]"
+                monresult.LabelNote.Text = "1-" & clientTampon1.nom & " " & clientTampon1.prenom & " [" & clientTampon1.total_transac.ToString & AppConfig.var_devise & "]"
                 monresult.BringToFront()
                 PanelBest.Controls.Add(monresult)
                 ligneTop = ligneTop + monresult.Height + 3
 
-                Dim clientTampon3 As Cclient = Nothing
+                Dim clientTampon2 As Cclient = Nothing
                 ' Reset before each pass, otherwise no one below the previous winner's total could
                 ' be found.
                 caTampon = 0
                 For monca = 0 To BaseClients.Count - 1
                     albase = BaseClients.Item(monca)
-                    Dim ajout As Boolean = False
-                    If albase.issupp = 0 And albase.ID <> clientTampon2.ID Then
+                    If albase.issupp = 0 And albase.ID <> clientTampon1.ID Then
                         If albase.total_transac > caTampon Then
                             caTampon = albase.total_transac
-                            clientTampon3 = albase
+                            clientTampon2 = albase
                         End If
                     End If
                 Next
-                If clientTampon3 IsNot Nothing Then
+                If clientTampon2 IsNot Nothing Then
                     Dim monresult2 As New lignerecent(Me)
                     monresult2.Top = ligneTop
-                    monresult2.ID_Nt = clientTampon3.ID
-                    monresult2.objclient = clientTampon3
+                    monresult2.ID_Nt = clientTampon2.ID
+                    monresult2.objclient = clientTampon2
                     monresult2.Left = gauche
-                    monresult2.LabelNote.Text = "2-" & clientTampon3.nom & " " & clientTampon3.prenom & " [" & clientTampon3.total_transac.ToString & AppConfig.var_devise & "]"
+                    monresult2.LabelNote.Text = "2-" & clientTampon2.nom & " " & clientTampon2.prenom & " [" & clientTampon2.total_transac.ToString & AppConfig.var_devise & "]"
                     monresult2.BringToFront()
                     PanelBest.Controls.Add(monresult2)
                     ligneTop = ligneTop + monresult2.Height + 3
 
 
-                    Dim clientTampon4 As Cclient = Nothing
+                    Dim clientTampon3 As Cclient = Nothing
                     caTampon = 0
                     For monca = 0 To BaseClients.Count - 1
                         albase = BaseClients.Item(monca)
-                        Dim ajout As Boolean = False
-                        If albase.issupp = 0 And albase.ID <> clientTampon2.ID And albase.ID <> clientTampon3.ID Then
+                        If albase.issupp = 0 And albase.ID <> clientTampon1.ID And albase.ID <> clientTampon2.ID Then
                             If albase.total_transac > caTampon Then
                                 caTampon = albase.total_transac
-                                clientTampon4 = albase
+                                clientTampon3 = albase
                             End If
                         End If
                     Next
-                    If clientTampon4 IsNot Nothing Then
+                    If clientTampon3 IsNot Nothing Then
 
                         Dim monresult3 As New lignerecent(Me)
                         monresult3.Top = ligneTop
-                        monresult3.ID_Nt = clientTampon4.ID
-                        monresult3.objclient = clientTampon4
+                        monresult3.ID_Nt = clientTampon3.ID
+                        monresult3.objclient = clientTampon3
                         monresult3.Left = gauche
-                        monresult3.LabelNote.Text = "3-" & clientTampon4.nom & " " & clientTampon4.prenom & " [" & clientTampon4.total_transac.ToString & AppConfig.var_devise & "]"
+                        monresult3.LabelNote.Text = "3-" & clientTampon3.nom & " " & clientTampon3.prenom & " [" & clientTampon3.total_transac.ToString & AppConfig.var_devise & "]"
                         monresult3.BringToFront()
                         PanelBest.Controls.Add(monresult3)
                         ligneTop = ligneTop + monresult3.Height + 3
 
-                        Dim clientTampon5 As Cclient = Nothing
+                        Dim clientTampon4 As Cclient = Nothing
                         caTampon = 0
                         For monca = 0 To BaseClients.Count - 1
                             albase = BaseClients.Item(monca)
-                            Dim ajout As Boolean = False
-                            If albase.issupp = 0 And albase.ID <> clientTampon2.ID And albase.ID <> clientTampon3.ID And albase.ID <> clientTampon4.ID Then
+                            If albase.issupp = 0 And albase.ID <> clientTampon1.ID And albase.ID <> clientTampon2.ID And albase.ID <> clientTampon3.ID Then
                                 If albase.total_transac > caTampon Then
                                     caTampon = albase.total_transac
-                                    clientTampon5 = albase
+                                    clientTampon4 = albase
                                 End If
                             End If
                         Next
-                        If clientTampon5 IsNot Nothing Then
+                        If clientTampon4 IsNot Nothing Then
 
                             Dim monresult4 As New lignerecent(Me)
                             monresult4.Top = ligneTop
-                            monresult4.ID_Nt = clientTampon5.ID
-                            monresult4.objclient = clientTampon5
+                            monresult4.ID_Nt = clientTampon4.ID
+                            monresult4.objclient = clientTampon4
                             monresult4.Left = gauche
-                            monresult4.LabelNote.Text = "4-" & clientTampon5.nom & " " & clientTampon5.prenom & " [" & clientTampon5.total_transac.ToString & AppConfig.var_devise & "]"
+                            monresult4.LabelNote.Text = "4-" & clientTampon4.nom & " " & clientTampon4.prenom & " [" & clientTampon4.total_transac.ToString & AppConfig.var_devise & "]"
                             monresult4.BringToFront()
                             PanelBest.Controls.Add(monresult4)
                             ligneTop = ligneTop + monresult4.Height + 3
 
 
-                            Dim clientTampon6 As Cclient = Nothing
+                            Dim clientTampon5 As Cclient = Nothing
                             caTampon = 0
                             For monca = 0 To BaseClients.Count - 1
                                 albase = BaseClients.Item(monca)
-                                Dim ajout As Boolean = False
-                                If albase.issupp = 0 And albase.ID <> clientTampon2.ID And albase.ID <> clientTampon3.ID And _
-                                 albase.ID <> clientTampon4.ID And albase.ID <> clientTampon5.ID Then
+                                If albase.issupp = 0 And albase.ID <> clientTampon1.ID And albase.ID <> clientTampon2.ID And _
+                                 albase.ID <> clientTampon3.ID And albase.ID <> clientTampon4.ID Then
                                     If albase.total_transac > caTampon Then
                                         caTampon = albase.total_transac
-                                        clientTampon6 = albase
+                                        clientTampon5 = albase
                                     End If
                                 End If
                             Next
-                            If clientTampon6 IsNot Nothing Then
+                            If clientTampon5 IsNot Nothing Then
 
                                 Dim monresult5 As New lignerecent(Me)
                                 monresult5.Top = ligneTop
-                                monresult5.ID_Nt = clientTampon6.ID
-                                monresult5.objclient = clientTampon6
+                                monresult5.ID_Nt = clientTampon5.ID
+                                monresult5.objclient = clientTampon5
                                 monresult5.Left = gauche
-                                monresult5.LabelNote.Text = "5-" & clientTampon6.nom & " " & clientTampon6.prenom & " [" & clientTampon6.total_transac.ToString & AppConfig.var_devise & "]"
+                                monresult5.LabelNote.Text = "5-" & clientTampon5.nom & " " & clientTampon5.prenom & " [" & clientTampon5.total_transac.ToString & AppConfig.var_devise & "]"
                                 monresult5.BringToFront()
                                 PanelBest.Controls.Add(monresult5)
                                 ligneTop = ligneTop + monresult5.Height + 3
 
-                                Dim clientTampon7 As Cclient = Nothing
+                                Dim clientTampon6 As Cclient = Nothing
                                 caTampon = 0
                                 For monca = 0 To BaseClients.Count - 1
                                     albase = BaseClients.Item(monca)
-                                    Dim ajout As Boolean = False
-                                    If albase.issupp = 0 And albase.ID <> clientTampon2.ID And albase.ID <> clientTampon3.ID And _
-                                    albase.ID <> clientTampon4.ID And albase.ID <> clientTampon5.ID And albase.ID <> clientTampon6.ID Then
+                                    If albase.issupp = 0 And albase.ID <> clientTampon1.ID And albase.ID <> clientTampon2.ID And _
+                                    albase.ID <> clientTampon3.ID And albase.ID <> clientTampon4.ID And albase.ID <> clientTampon5.ID Then
                                         If albase.total_transac > caTampon Then
                                             caTampon = albase.total_transac
-                                            clientTampon7 = albase
+                                            clientTampon6 = albase
                                         End If
                                     End If
                                 Next
-                                If clientTampon7 IsNot Nothing Then
+                                If clientTampon6 IsNot Nothing Then
 
                                     Dim monresult6 As New lignerecent(Me)
                                     monresult6.Top = ligneTop
-                                    monresult6.ID_Nt = clientTampon7.ID
-                                    monresult6.objclient = clientTampon7
+                                    monresult6.ID_Nt = clientTampon6.ID
+                                    monresult6.objclient = clientTampon6
                                     monresult6.Left = gauche
-                                    monresult6.LabelNote.Text = "6-" & clientTampon7.nom & " " & clientTampon7.prenom & " [" & clientTampon7.total_transac.ToString & AppConfig.var_devise & "]"
+                                    monresult6.LabelNote.Text = "6-" & clientTampon6.nom & " " & clientTampon6.prenom & " [" & clientTampon6.total_transac.ToString & AppConfig.var_devise & "]"
                                     monresult6.BringToFront()
                                     PanelBest.Controls.Add(monresult6)
                                     ligneTop = ligneTop + monresult6.Height + 3
@@ -649,7 +632,7 @@ Partial Public Class FormP
     Private Sub SurbrillanceValue()
         Dim c As Control
         Dim balayage As Integer = 0
-        Dim nombre As Object = PanelResult.Controls.Count
+        Dim nombre As Integer = PanelResult.Controls.Count
         If posisearch > (nombre - 2) Then posisearch = 0
 
         For Each c In PanelResult.Controls
@@ -770,11 +753,11 @@ Partial Public Class FormP
         saveToElement()
     End Sub
 
-    Private Sub ComboSuiviPar_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboDossier.Leave
+    Private Sub ComboDossier_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboDossier.Leave
         saveToElement()
     End Sub
 
-    Private Sub ComboSuiviPar_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboDossier.KeyUp
+    Private Sub ComboDossier_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboDossier.KeyUp
         saveToElement()
     End Sub
 

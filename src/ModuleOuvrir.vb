@@ -14,7 +14,6 @@ Module ModuleOuvrir
         Dim clients As Cclients
         Dim Client As Cclient
         ''' --- Variables de lecture
-        Dim NumeroClient As Integer
         Dim elmListe1 As XmlNodeList
         Dim elm1 As XmlNode
         Dim elm2 As XmlNode, elm3 As XmlNode
@@ -55,7 +54,6 @@ Module ModuleOuvrir
         Client = New Cclient
 
         ''' PHASE 4 - Affectations des membres du clients
-        NumeroClient = -1
         ' This matches every descendant named Client, not only direct children.
         elmListe1 = xmldoc.DocumentElement.GetElementsByTagName("Client")
 
@@ -205,7 +203,7 @@ Module ModuleOuvrir
         End Try
 
 
-        Return Val(ss)
+        Return ss
     End Function
 
     ''' <summary>
@@ -223,7 +221,6 @@ Module ModuleOuvrir
     End Function
     Public Function helperDate(ByVal dateI As Date) As Date
         Try
-            dateI = dateI
             ' Any year before 1950, including the default 01/01/0001, is replaced by the current
             ' date.
             If dateI.Year < 1950 Then

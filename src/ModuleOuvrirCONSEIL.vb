@@ -18,7 +18,6 @@ Module ModuleOuvrirCONSEIL
             Return New Cconseils
         End Try
         Try
-            Dim NumeroConseil As Integer = -1
             Dim elmListe1 As XmlNodeList = xmldoc.DocumentElement.GetElementsByTagName("data")
             For Each elm1 As XmlNode In elmListe1
                 For Each elm2 As XmlNode In elm1.ChildNodes

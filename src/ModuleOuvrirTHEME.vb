@@ -15,7 +15,6 @@ Module ModuleOuvrirTHEME
             Return New C_THEME
         End Try
         Dim newTheme As New C_THEME
-        Dim IndexRect As Integer = -1
 
         Dim NodeNewletter As XmlNodeList = DOC.DocumentElement.GetElementsByTagName("newletter")
         For Each child As XmlNode In NodeNewletter

@@ -105,10 +105,6 @@ Module ModuleParamNL
             Exit Sub
         End Try
 
-        Dim Numdata As Integer = -1
-
-        Dim TailleCarFont As Integer = 20
-
         ' Every <data> element under the root is read, whatever the root is called. If there are
         ' several, the later ones overwrite earlier values. Names are compared exactly and
         ' case-sensitively, unknown elements are ignored, and absent ones keep their defaults.
@@ -194,8 +190,6 @@ Module ModuleParamNL
         ' The saved root is <d>. OuvrirParamNL searches below any root, so only the <data> element
         ' name matters.
         Doc.LoadXml("<d></d>")
-        Dim RootNode As XmlElement = Doc.CreateElement("datas")
-
         Dim e As XmlElement = Doc.CreateElement("data")
 
         ' These element names must match the LocalName tests in OuvrirParamNL exactly. A rename on
@@ -227,11 +221,11 @@ Module ModuleParamNL
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_Title_NLAlign")
-        n.InnerText = f_Title.NLAlign.ToString
+        n.InnerText = f_Title.NLAlign
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_Title_NLFontTheme")
-        n.InnerText = f_Title.NLFontTheme.ToString
+        n.InnerText = f_Title.NLFontTheme
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle_NLSize")
@@ -247,11 +241,11 @@ Module ModuleParamNL
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle_NLAlign")
-        n.InnerText = f_SubTitle.NLAlign.ToString
+        n.InnerText = f_SubTitle.NLAlign
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle_NLFontTheme")
-        n.InnerText = f_SubTitle.NLFontTheme.ToString
+        n.InnerText = f_SubTitle.NLFontTheme
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle2_NLSize")
@@ -267,11 +261,11 @@ Module ModuleParamNL
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle2_NLAlign")
-        n.InnerText = f_SubTitle2.NLAlign.ToString
+        n.InnerText = f_SubTitle2.NLAlign
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle2_NLFontTheme")
-        n.InnerText = f_SubTitle2.NLFontTheme.ToString
+        n.InnerText = f_SubTitle2.NLFontTheme
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle3_NLSize")
@@ -287,11 +281,11 @@ Module ModuleParamNL
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle3_NLAlign")
-        n.InnerText = f_SubTitle3.NLAlign.ToString
+        n.InnerText = f_SubTitle3.NLAlign
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_SubTitle3_NLFontTheme")
-        n.InnerText = f_SubTitle3.NLFontTheme.ToString
+        n.InnerText = f_SubTitle3.NLFontTheme
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_Content_t_NLSize")
@@ -307,11 +301,11 @@ Module ModuleParamNL
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_Content_t_NLAlign")
-        n.InnerText = f_Content_t.NLAlign.ToString
+        n.InnerText = f_Content_t.NLAlign
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_Content_t_NLFontTheme")
-        n.InnerText = f_Content_t.NLFontTheme.ToString
+        n.InnerText = f_Content_t.NLFontTheme
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_Content_NLSize")
@@ -327,11 +321,11 @@ Module ModuleParamNL
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_Content_NLAlign")
-        n.InnerText = f_Content.NLAlign.ToString
+        n.InnerText = f_Content.NLAlign
         e.AppendChild(n)
 
         n = Doc.CreateElement("f_Content_NLFontTheme")
-        n.InnerText = f_Content.NLFontTheme.ToString
+        n.InnerText = f_Content.NLFontTheme
         e.AppendChild(n)
 
         n = Doc.CreateElement("str_title")

@@ -138,7 +138,6 @@ Public Class PhoningList
         End While
         PanelListe.Controls.Clear()
         Dim cpt As Integer
-        Dim numero_clt As Integer = 0
         ' Rows are stacked from y = 3; with rows 40 high they sit at 3, 43, 83.
         Dim y As Integer = 3
 
@@ -184,7 +183,6 @@ Public Class PhoningList
             'gestion position Y suivante
 
             y = y + NewCall.Height
-            numero_clt += 1
         Next
         ActivePhoning = chaine
     End Sub

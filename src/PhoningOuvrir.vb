@@ -19,8 +19,6 @@ Module PhoningOuvrir
 
         Dim newClient As New Cclient
 
-        Dim IndexNote As Integer = -1
-
         Dim NodeNewletter As XmlNodeList = DOC.DocumentElement.GetElementsByTagName("Client")
         For Each child As XmlNode In NodeNewletter
             For Each nodeprop As XmlNode In child.ChildNodes

@@ -261,13 +261,12 @@ Public Class SendMailForm
         Dim nbMail As Integer = 0
         Dim topligne As Integer = 3
         Dim contact As Cclient
-        Dim counter As Integer = 0
         For i = 0 To MailsClient.Count - 1
 
             contact = MailsClient.Item(i)
             ' Only the first 100 contacts get a row. The count still includes all of them, and
             ' eclaireControl finds no row to colour past the 100th.
-            If counter < 100 Then
+            If nbMail < 100 Then
                 Dim ctr As New lignemail(Me)
                 ctr.Top = topligne
                 ctr.ID_Nt = contact.ID
@@ -279,7 +278,6 @@ Public Class SendMailForm
                 PanelResult.Controls.Add(ctr)
                 topligne = topligne + ctr.Height + 3
             End If
-            counter = counter + 1
             nbMail = nbMail + 1
         Next
         LabelNBMAIL.Text = nbMail & " emails"
@@ -522,7 +520,6 @@ Public Class SendMailForm
 
         For i = 0 To FormO.BaseClients.Count - 1
             ch = FormO.BaseClients.Item(i)
-            Dim cont As Boolean = False
             ' Clears the flag for every contact, including deleted ones, then rebuilds the list.
             ch.havemail = False
         Next

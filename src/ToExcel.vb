@@ -15,8 +15,6 @@ Module ToExcel
         Dim i As Integer
         For i = 0 To translate.FoP.BaseClients.Count - 1
             cli = translate.FoP.BaseClients(i)
-            Dim found As Boolean = False
-
             ' Only clients whose issupp is 0 are exported, after the header row.
             If cli.issupp = 0 Then
                 ch = ch & cli.toCvs & sl

@@ -14,7 +14,6 @@ Public Class VisuAlertes
             PanelListe.Controls(0).Dispose()
         End While
         PanelListe.Controls.Clear()
-        Dim i As Integer = 0
         Dim cli As Cclient
 
         Dim topc As Integer = 5
@@ -25,8 +24,6 @@ Public Class VisuAlertes
 
         For k = 0 To translate.FoP.BaseClients.Count - 1
             cli = translate.FoP.BaseClients(k)
-            Dim found As Boolean = False
-
             If cli.issupp = 0 Then
                 If cli.have_alerte = True Then
                     Dim conts As New contact_alerte(translate.FoP, Me)

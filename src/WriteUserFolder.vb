@@ -19,20 +19,16 @@ Module WriteUserFolder
     Public Sub InitialisePathUser()
         CreatePathUser()
 
-        Dim find As Boolean = False
         Try
             Dim sSource As String
             sSource = Environment.GetEnvironmentVariable("ALLUSERSPROFILE")
             sSource = sSource & "\NorvoVel\CRM"
             If Directory.Exists(sSource) Then
                 UserFolder = sSource
-                find = True
             End If
         Catch ex As Exception
             UserFolder = ""
         End Try
-        If find Then
-        End If
     End Sub
     ''' <summary>
     ''' Requires ALLUSERSPROFILE to be set, because ToString is called on it outside any Try.
@@ -166,10 +162,9 @@ Module WriteUserFolder
     ''' nothing.
     ''' </summary>
     Private Sub CopieRepertoire(ByVal FolderBase As String, ByVal FolderDest As String)
-        Dim Folder As String = FolderBase
         Try
-            For Each dir As String In Directory.GetFileSystemEntries(Folder)
-                Dim Dir1 As String = Mid(dir, Len(Folder) + 1)
+            For Each dir As String In Directory.GetFileSystemEntries(FolderBase)
+                Dim Dir1 As String = Mid(dir, Len(FolderBase) + 1)
                 Dir1 = Replace(Dir1, "\", "")
                 If (File.Exists(dir) And ((Dir1.IndexOf(".xml") <> -1) Or (Dir1.IndexOf(".jpg") <> -1) Or (Dir1.IndexOf(".mod") <> -1))) Then
                     CopieFileExecute(dir, FolderDest & "\" & Dir1)
@@ -191,10 +186,9 @@ Module WriteUserFolder
         End Try
     End Sub
     Private Sub CompleteRepertoire(ByVal FolderBase As String, ByVal FolderDest As String)
-        Dim Folder As String = FolderBase
         Try
-            For Each dir As String In Directory.GetFileSystemEntries(Folder)
-                Dim Dir1 As String = Mid(dir, Len(Folder) + 1)
+            For Each dir As String In Directory.GetFileSystemEntries(FolderBase)
+                Dim Dir1 As String = Mid(dir, Len(FolderBase) + 1)
                 Dir1 = Replace(Dir1, "\", "")
                 If (File.Exists(dir) And ((Dir1.IndexOf(".xml") <> -1) Or (Dir1.IndexOf(".jpg") <> -1) Or (Dir1.IndexOf(".html") <> -1) Or (Dir1.IndexOf(".css") <> -1) Or (Dir1.IndexOf(".mod") <> -1))) Then
                     CopieFileExecute(dir, FolderDest & "\" & Dir1)
