@@ -111,7 +111,7 @@ Public Class Cls_FicheClients                                             ' ----
     Public Function C_header(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
 
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftnormal))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
         c.MinimumHeight = 19
         ' FixedHeight overrides MinimumHeight. Text taller than 19 pt is clipped rather than
@@ -119,14 +119,14 @@ Public Class Cls_FicheClients                                             ' ----
         c.FixedHeight = 19
         c.BackgroundColor = New iTextSharp.text.BaseColor(Color.Gray)
         c.BorderColor = New iTextSharp.text.BaseColor(Color.Gray)
-        ' This final value replaces the 2 set above. 30 contains bottom (2), left (4) and right
-        ' (8) but not top (1), so no top line is drawn. The other cell builders repeat this.
+        ' This final value replaces the BOTTOM_BORDER set above. 30 contains bottom (2), left (4)
+        ' and right (8) but not top (1), so no top line is drawn. The other cell builders repeat this.
         c.Border = 30
         Return c
     End Function
     Public Function C_header3(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftnormal))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = 3
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
         c.MinimumHeight = 18
@@ -138,7 +138,7 @@ Public Class Cls_FicheClients                                             ' ----
     End Function
     Public Function C_headerMax(ByVal v As String, ByVal nbcol As Integer) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftnormal))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = nbcol
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
         c.MinimumHeight = 18
@@ -150,7 +150,7 @@ Public Class Cls_FicheClients                                             ' ----
     End Function
     Public Function cell_double(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetail))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = 2
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
         c.MinimumHeight = 18
@@ -165,7 +165,7 @@ Public Class Cls_FicheClients                                             ' ----
     ''' </summary>
     Public Function cell_double_noHeight(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetail))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = 2
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_TOP
         c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_CENTER
@@ -179,7 +179,7 @@ Public Class Cls_FicheClients                                             ' ----
     ''' </summary>
     Public Function cell_full_noHeight(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetailIdent))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = 5
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_TOP
         c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_CENTER
@@ -190,7 +190,7 @@ Public Class Cls_FicheClients                                             ' ----
     End Function
     Public Function C_Detail(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetail))
-        c.Border = 1 'iTextSharp.text.Rectangle.TOP_BORDER
+        c.Border = iTextSharp.text.Rectangle.TOP_BORDER
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
         c.HorizontalAlignment = iTextSharp.text.Element.ALIGN_RIGHT
         c.MinimumHeight = 18
@@ -362,7 +362,7 @@ Public Class Cls_FicheClients                                             ' ----
             Dim l As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(""))
             ' Blank cell under the product column, so "Total" lines up with the date column.
             l.Colspan = colRef
-            l.HorizontalAlignment = 0
+            l.HorizontalAlignment = iTextSharp.text.Element.ALIGN_LEFT
             t.AddCell(l)
 
             t.AddCell(cell_3("Total"))
@@ -374,7 +374,7 @@ Public Class Cls_FicheClients                                             ' ----
                 Dim l7 As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(""))
                 l7.Colspan = 4
                 l7.Border = iTextSharp.text.Rectangle.LEFT_BORDER
-                l7.HorizontalAlignment = 0
+                l7.HorizontalAlignment = iTextSharp.text.Element.ALIGN_LEFT
                 t.AddCell(l7)
             End If
         End If
@@ -431,7 +431,7 @@ Public Class Cls_FicheClients                                             ' ----
     End Function
     Function C_Prix(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetail))
-        c.Border = 1 'iTextSharp.text.Rectangle.TOP_BORDER
+        c.Border = iTextSharp.text.Rectangle.TOP_BORDER
         c.Colspan = 3
 
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
@@ -443,7 +443,7 @@ Public Class Cls_FicheClients                                             ' ----
     '   -
     Function cell_3(ByVal v As String) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetail))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = 3
 
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
@@ -454,7 +454,7 @@ Public Class Cls_FicheClients                                             ' ----
     End Function
     Function cell_max(ByVal v As String, ByVal nbcol As Integer) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetail))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = nbcol
 
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE
@@ -465,7 +465,7 @@ Public Class Cls_FicheClients                                             ' ----
     End Function
     Function cell_max_center(ByVal v As String, ByVal nbcol As Integer) As iTextSharp.text.pdf.PdfPCell
         Dim c As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase(v, ftdetail))
-        c.Border = 2 'iTextSharp.text.Rectangle.BOTTOM_BORDER
+        c.Border = iTextSharp.text.Rectangle.BOTTOM_BORDER
         c.Colspan = nbcol
 
         c.VerticalAlignment = iTextSharp.text.Element.ALIGN_MIDDLE

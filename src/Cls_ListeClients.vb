@@ -87,9 +87,9 @@ Public Class Cls_ListeClients
 
     Public Function C_header(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftnormal))
-        ' Only the last Border assignment counts, so 30 further down replaces this 2. The same is
-        ' true in every cell builder below.
-        cell.Border = 2
+        ' Only the last Border assignment counts, so 30 further down replaces this BOTTOM_BORDER.
+        ' The same is true in every cell builder below.
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         ' FixedHeight keeps header rows at 19 points however long the label is.
         cell.MinimumHeight = 19
@@ -101,7 +101,7 @@ Public Class Cls_ListeClients
     End Function
     Public Function C_header2(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftnormal))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 2
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 18
@@ -113,7 +113,7 @@ Public Class Cls_ListeClients
     End Function
     Public Function C_header4(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftnormal))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 4
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 18
@@ -125,7 +125,7 @@ Public Class Cls_ListeClients
     End Function
     Public Function cell_2(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 2
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 18
@@ -135,7 +135,7 @@ Public Class Cls_ListeClients
     End Function
     Public Function cell_4(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 4
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 18
@@ -145,7 +145,7 @@ Public Class Cls_ListeClients
     End Function
     Public Function cell_double_noHeight(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 2
         cell.VerticalAlignment = PdfPCell.ALIGN_TOP
         cell.HorizontalAlignment = PdfPCell.ALIGN_CENTER
@@ -156,7 +156,7 @@ Public Class Cls_ListeClients
     End Function
     Public Function C_Detail(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 1
+        cell.Border = PdfPCell.TOP_BORDER
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
         cell.MinimumHeight = 18
@@ -248,7 +248,7 @@ Public Class Cls_ListeClients
     ''' </summary>
     Public Function C_Prix(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 1
+        cell.Border = PdfPCell.TOP_BORDER
         cell.Colspan = 1
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.HorizontalAlignment = PdfPCell.ALIGN_RIGHT

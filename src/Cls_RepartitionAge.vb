@@ -83,8 +83,9 @@ Public Class Cls_RepartitionAge
 
     Public Function C_header(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftnormal))
-        ' The later Border = 30 replaces this 2. Only the last assignment counts in each builder.
-        cell.Border = 2
+        ' The later Border = 30 replaces this BOTTOM_BORDER. Only the last assignment counts in each
+        ' builder.
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 19
         cell.FixedHeight = 19
@@ -95,7 +96,7 @@ Public Class Cls_RepartitionAge
     End Function
     Public Function C_header2(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftnormal))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 2
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 18
@@ -107,7 +108,7 @@ Public Class Cls_RepartitionAge
     End Function
     Public Function C_header4(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftnormal))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 4
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 18
@@ -119,7 +120,7 @@ Public Class Cls_RepartitionAge
     End Function
     Public Function cell_2(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 2
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 18
@@ -129,7 +130,7 @@ Public Class Cls_RepartitionAge
     End Function
     Public Function cell_4(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 4
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.MinimumHeight = 18
@@ -139,7 +140,7 @@ Public Class Cls_RepartitionAge
     End Function
     Public Function cell_double_noHeight(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 2
+        cell.Border = PdfPCell.BOTTOM_BORDER
         cell.Colspan = 2
         cell.VerticalAlignment = PdfPCell.ALIGN_TOP
         cell.HorizontalAlignment = PdfPCell.ALIGN_CENTER
@@ -150,7 +151,7 @@ Public Class Cls_RepartitionAge
     End Function
     Public Function C_Detail(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 1
+        cell.Border = PdfPCell.TOP_BORDER
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
         cell.MinimumHeight = 18
@@ -293,12 +294,12 @@ Public Class Cls_RepartitionAge
     End Function
 
     ''' <summary>
-    ''' Spans two columns so each row closes at six. Border = 1 is replaced below by the right and
+    ''' Spans two columns so each row closes at six. TOP_BORDER is replaced below by the right and
     ''' bottom borders only.
     ''' </summary>
     Public Function C_Prix(valeur As String) As PdfPCell
         Dim cell As PdfPCell = New PdfPCell(New Phrase(valeur, ftdetail))
-        cell.Border = 1
+        cell.Border = PdfPCell.TOP_BORDER
         cell.Colspan = 2
         cell.VerticalAlignment = PdfPCell.ALIGN_MIDDLE
         cell.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
