@@ -7,10 +7,10 @@ Imports System.IO
 Partial Public Class FormP
     Inherits System.Windows.Forms.Form
 
-    ' **************** Painels ****************************************
+    ' **************** Panneaux ****************************************
 
     Private Sub redimAccueil()
-        ' --- Painel Base Clients
+        ' --- Panneau Base Clients
         PanelListe.Width = 250
         PanelListe.Height = 340
         PanelListe.Left = LeftPanneaux
